@@ -32,6 +32,43 @@ Namespace Controls
         Public Property My_SQL As String = ""
         Public Property My_TypeCombobox As EnumTypeCombobox = EnumTypeCombobox.Standart
 
+        ''' <summary>
+        ''' Fills the list named by My_DataSource: a view of the registry "Combobox_ALL_..." ("*"
+        ''' stands for My_Name), any other name a saved query of the company's database.
+        ''' </summary>
+        Public Sub My_Fill()
+            If My_DataSource = "" Then Return
+            Dim SQL As String = "SELECT * FROM [" & My_DataSource & "]"
+            Dim ConnectionID As Integer = My_ConnectionID
+            If My_DataSource.StartsWith("Combobox_ALL_", StringComparison.OrdinalIgnoreCase) Then
+                Dim View As Core.Views = Core.INIT.ViewInfo(My_DataSource.Replace("*", My_Name))
+                If View Is Nothing Then
+                    Core.Log.Debug("MyComboBox " & Name & ": в реестре нет списка " & My_DataSource.Replace("*", My_Name))
+                    Return
+                End If
+                SQL = View.SQL
+                ConnectionID = View.ConnectionID
+            End If
+            Core.Fill.Combobox(Me, SQL, ConnectionID, My_IsAddBlankRow, My_IsAutoComplateMode)
+        End Sub
+
+        ''' <summary>
+        ''' Selects the entry whose value is Value (compared as text, so that the list's and the
+        ''' record's number types need not agree); none when there is no such entry.
+        ''' </summary>
+        Public Sub My_SelectValue(ByVal Value As Object)
+            SelectedIndex = -1
+            Dim Table As DataTable = TryCast(DataSource, DataTable)
+            If Table Is Nothing OrElse Value Is Nothing OrElse IsDBNull(Value) Then Return
+            Dim Text As String = Convert.ToString(Value, Globalization.CultureInfo.InvariantCulture)
+            For i As Integer = 0 To Table.Rows.Count - 1
+                If Convert.ToString(Table.Rows(i)(ValueMember), Globalization.CultureInfo.InvariantCulture) = Text Then
+                    SelectedIndex = i
+                    Return
+                End If
+            Next
+        End Sub
+
     End Class
 
 End Namespace

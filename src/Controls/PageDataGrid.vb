@@ -1,0 +1,128 @@
+Namespace Controls
+
+    ''' <summary>
+    ''' A grid of a query's rows with its PageNavigator1, saved back through Core.MyAdapter. A
+    ''' column whose name has a list in the registry (Combobox_ALL_column) is a combo box column
+    ''' of that list.
+    ''' </summary>
+    Public Class PageDataGrid
+        Inherits UserControl
+
+        Public ReadOnly DataGridView1 As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False}
+        Public ReadOnly PageNavigator1 As New PageNavigator With {.Dock = DockStyle.Bottom, .AutoSize = True}
+        Protected ReadOnly HiddenColumns As New List(Of String)
+        Private Adapter As Core.MyAdapter
+        Private Data As DataSet
+        Private LastSQL As String = ""
+        Private LastConnectionID As Integer
+        Private LastValues() As Object
+
+        Public Sub New()
+            Controls.Add(DataGridView1)
+            Controls.Add(PageNavigator1)
+            PageNavigator1.PageDataGrid1 = Me
+            PageNavigator1.SetDefaultButtons(True, True, True, True, True, True, True, True, False)
+            AddHandler DataGridView1.DataError, Sub(sender As Object, e As DataGridViewDataErrorEventArgs)
+                                                    Core.Log.Debug(Name & ": " & e.Exception.Message)
+                                                    e.ThrowException = False
+                                                End Sub
+        End Sub
+
+        ''' <summary>
+        ''' Shows the rows of SQL, over ConnectionID or else the connection of the menu with the
+        ''' tag MenuTag; IsEdit lets the rows be edited. The fifth argument is not used.
+        ''' </summary>
+        Public Sub Setting(ByVal MenuTag As String, ByVal SQL As String, ByVal ConnectionID As Integer, ByVal IsEdit As Boolean, ByVal Unused As Boolean)
+            Dim Menu As Core.Menus = Core.INIT.MenuTagInfo(MenuTag)
+            If ConnectionID <= 0 AndAlso Menu IsNot Nothing Then ConnectionID = Menu.ConnectionID
+            DataGridView1.ReadOnly = Not IsEdit
+            LoadData(SQL, ConnectionID)
+        End Sub
+
+        ''' <summary>
+        ''' Reads the rows of SQL, its "?" taking Values in order, and shows them.
+        ''' </summary>
+        Protected Sub LoadData(ByVal SQL As String, ByVal ConnectionID As Integer, ByVal ParamArray Values() As Object)
+            LastSQL = SQL
+            LastConnectionID = ConnectionID
+            LastValues = Values
+            If Adapter IsNot Nothing Then Adapter.Dispose()
+            Adapter = New Core.MyAdapter
+            Dim DbAdapter As Common.DbDataAdapter = Adapter.GetDbDataAdapter(SQL, CommandType.Text, ConnectionID, False)
+            Data = New DataSet
+            If DbAdapter IsNot Nothing Then
+                For Each Value As Object In Values
+                    Dim Parameter As Common.DbParameter = DbAdapter.SelectCommand.CreateParameter()
+                    Parameter.Value = Value
+                    DbAdapter.SelectCommand.Parameters.Add(Parameter)
+                Next
+                Adapter.Fill(Data)
+            End If
+            If Adapter.CurrentError <> "" OrElse Data.Tables.Count = 0 Then
+                MsgBox(Adapter.CurrentError, MsgBoxStyle.Critical, Name)
+                Clear()
+                Return
+            End If
+            Dim Table As DataTable = Data.Tables(0)
+            AddHandler Table.TableNewRow, Sub(sender As Object, e As DataTableNewRowEventArgs) NewRowDefaults(e.Row)
+            DataGridView1.DataSource = Nothing
+            DataGridView1.Columns.Clear()
+            For Each Column As DataColumn In Table.Columns
+                Dim GridColumn As DataGridViewColumn = New DataGridViewTextBoxColumn
+                Dim View As Core.Views = Core.INIT.ViewInfo("Combobox_ALL_" & Column.ColumnName)
+                If Column.DataType Is GetType(Boolean) Then
+                    GridColumn = New DataGridViewCheckBoxColumn
+                ElseIf View IsNot Nothing Then
+                    Dim List As DataSet = Core.INIT.GetDataset(View.SQL, CommandType.Text, View.ConnectionID)
+                    Dim Combo As New DataGridViewComboBoxColumn
+                    If List IsNot Nothing Then
+                        Combo.DataSource = List.Tables(0)
+                        Combo.ValueMember = List.Tables(0).Columns(0).ColumnName
+                        Combo.DisplayMember = List.Tables(0).Columns(Math.Min(1, List.Tables(0).Columns.Count - 1)).ColumnName
+                    End If
+                    GridColumn = Combo
+                End If
+                GridColumn.Name = Column.ColumnName
+                GridColumn.DataPropertyName = Column.ColumnName
+                GridColumn.HeaderText = Column.ColumnName
+                GridColumn.Visible = Not HiddenColumns.Contains(Column.ColumnName, StringComparer.OrdinalIgnoreCase)
+                DataGridView1.Columns.Add(GridColumn)
+            Next
+            DataGridView1.DataSource = Table
+            PageNavigator1.ShowLabel()
+        End Sub
+
+        ''' <summary>
+        ''' Values of a row that the user adds; none here.
+        ''' </summary>
+        Protected Overridable Sub NewRowDefaults(ByVal Row As DataRow)
+        End Sub
+
+        Protected Sub Clear()
+            Data = Nothing
+            DataGridView1.DataSource = Nothing
+        End Sub
+
+        Friend Sub Reload()
+            If LastSQL <> "" Then LoadData(LastSQL, LastConnectionID, LastValues)
+        End Sub
+
+        ''' <summary>
+        ''' Writes the added, edited and deleted rows back and reads them again (to show the new
+        ''' rows' keys); returns the failure's text or "".
+        ''' </summary>
+        Friend Function Save() As String
+            If Data Is Nothing Then Return ""
+            DataGridView1.EndEdit()
+            Dim Manager As BindingManagerBase = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+            If Manager IsNot Nothing Then Manager.EndCurrentEdit()
+            If Data.Tables(0).GetChanges() Is Nothing Then Return ""
+            Adapter.Update(Data)
+            If Adapter.CurrentError <> "" Then Return Adapter.CurrentError
+            Reload()
+            Return ""
+        End Function
+
+    End Class
+
+End Namespace

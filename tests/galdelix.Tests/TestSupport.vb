@@ -1,0 +1,75 @@
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The company's database made anew from its script, read directly; message boxes answered.
+''' </summary>
+Public Module TestSupport
+
+    Public ReadOnly Property Folder As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Deletes the databases so that they are made again from their scripts, and starts the
+    ''' framework as the program's start does.
+    ''' </summary>
+    Public Sub FreshData()
+        For Each file As String In IO.Directory.GetFiles(IO.Path.Combine(Folder, "App_Data"), "*.mdb")
+            IO.File.Delete(file)
+        Next
+        galdelix.Core.INIT.Initialize()
+    End Sub
+
+    Public Function Query(ByVal SQL As String, ByVal ParamArray Values() As Object) As DataTable
+        Dim table As New DataTable
+        Using connection As New SqliteConnection("Data Source=" & IO.Path.Combine(Folder, "App_Data", "Баланс предприятия_Пример_01.mdb"))
+            connection.Open()
+            Using adapter As New SqliteDataAdapter(SQL, connection)
+                For Each value As Object In Values
+                    adapter.SelectCommand.Parameters.Add(New SqliteParameter() With {.Value = value})
+                Next
+                adapter.Fill(table)
+            End Using
+        End Using
+        Return table
+    End Function
+
+    Public Function Scalar(ByVal SQL As String, ByVal ParamArray Values() As Object) As Object
+        Return Query(SQL, Values).Rows(0)(0)
+    End Function
+
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>
+    ''' Answers every message box that opens while Action runs with the given button, and keeps
+    ''' the texts in Messages.
+    ''' </summary>
+    Public Sub Answering(ByVal Answer As DialogResult, ByVal Action As Action)
+        Messages.Clear()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If frm.Modal AndAlso frm.GetType().Name.Contains("MessageBox") Then
+                                           Messages.Add(String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           frm.DialogResult = Answer
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Action()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+    End Sub
+
+    Public Function Find(Of T As Control)(ByVal Parent As Control, ByVal Name As String) As T
+        Return CType(Parent.Controls.Find(Name, True).First(), T)
+    End Function
+
+End Module
