@@ -22,6 +22,9 @@ Public Module TestSupport
             IO.File.Delete(file)
         Next
         galdelix.Core.INIT.Initialize()
+        Using connection = galdelix.Core.INIT.GetConnection(galdelix.Core.INIT.LoginConnectionID)
+            connection.Open()
+        End Using
     End Sub
 
     Public Function Query(ByVal SQL As String, ByVal ParamArray Values() As Object) As DataTable
@@ -54,7 +57,8 @@ Public Module TestSupport
         AddHandler timer.Tick, Sub()
                                    For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If frm.Modal AndAlso frm.GetType().Name.Contains("MessageBox") Then
-                                           Messages.Add(String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           ' Mono's message box keeps its text in a field of its own.
+                                           Messages.Add(CStr(frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
                                            frm.DialogResult = Answer
                                        End If
                                    Next
