@@ -21,9 +21,12 @@ Namespace Core
                 Dim command As New OleDbCommand(SQL, Connection)
                 command.CommandType = CommandType1
                 Adapter = New OleDbDataAdapter(command)
+                ' A query that cannot run gives no adapter, only its reason.
+                Adapter.FillSchema(New DataTable, SchemaType.Source)
                 Return Adapter
             Catch ex As Exception
                 CurrentError = ex.Message
+                Adapter = Nothing
                 Return Nothing
             End Try
         End Function
