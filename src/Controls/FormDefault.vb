@@ -30,6 +30,19 @@ Namespace Controls
                     Combo.My_Fill()
                 Next
                 ListsFilled = True
+                ' Mono sizes an auto-sized box from the bounds of a child docked to fill it, so the
+                ' two keep whatever size they once had or grow each other without end: each such
+                ' box (innermost first) gets the height its child needs, and the form keeps the size
+                ' its designer gave it.
+                AutoSize = False
+                For Each Box As Control In AllControls(Me).Reverse()
+                    Dim Child As Control = Box.Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.Dock = DockStyle.Fill)
+                    If Box.AutoSize AndAlso Child IsNot Nothing AndAlso Not TypeOf Box Is TableLayoutPanel Then
+                        Box.AutoSize = False
+                        Box.Height = Child.Top + If(Child.AutoSize, Child.GetPreferredSize(New Size(Child.Width, 0)).Height, Child.Height) + Box.Padding.Bottom
+                    End If
+                Next
+                PerformLayout()
             End If
             Dim Pager As PageNavigator = AllControls(Me).OfType(Of PageNavigator)().First()
             Pager.LoadCard(Me, Menu, CType(Args(0), PageNavigator).Parameters.CurrentPosition(Menu.KeyField))

@@ -33,6 +33,19 @@ Namespace Controls
         Public Property My_TypeCombobox As EnumTypeCombobox = EnumTypeCombobox.Standart
 
         ''' <summary>
+        ''' Mono draws SystemColors.ActiveCaptionText (black on Windows) white, which would hide the
+        ''' text on the designers' white boxes; it is drawn as ControlText.
+        ''' </summary>
+        Public Overrides Property ForeColor As Color
+            Get
+                Return MyBase.ForeColor
+            End Get
+            Set(ByVal value As Color)
+                MyBase.ForeColor = If(value = SystemColors.ActiveCaptionText, SystemColors.ControlText, value)
+            End Set
+        End Property
+
+        ''' <summary>
         ''' Fills the list named by My_DataSource: a view of the registry "Combobox_ALL_..." ("*"
         ''' stands for My_Name), any other name a saved query of the company's database.
         ''' </summary>
@@ -60,9 +73,9 @@ Namespace Controls
             SelectedIndex = -1
             Dim Table As DataTable = TryCast(DataSource, DataTable)
             If Table Is Nothing OrElse Value Is Nothing OrElse IsDBNull(Value) Then Return
-            Dim Text As String = Convert.ToString(Value, Globalization.CultureInfo.InvariantCulture)
+            Dim ValueText As String = Convert.ToString(Value, Globalization.CultureInfo.InvariantCulture)
             For i As Integer = 0 To Table.Rows.Count - 1
-                If Convert.ToString(Table.Rows(i)(ValueMember), Globalization.CultureInfo.InvariantCulture) = Text Then
+                If Convert.ToString(Table.Rows(i)(ValueMember), Globalization.CultureInfo.InvariantCulture) = ValueText Then
                     SelectedIndex = i
                     Return
                 End If

@@ -8,14 +8,15 @@ Namespace Controls
     Public Class PageDataGrid
         Inherits UserControl
 
-        Public ReadOnly DataGridView1 As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False}
+        Public ReadOnly DataGridView1 As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False}
         Public ReadOnly PageNavigator1 As New PageNavigator With {.Dock = DockStyle.Bottom, .AutoSize = True}
         Protected ReadOnly HiddenColumns As New List(Of String)
+        ''' <summary>The columns shown, Nothing for all but the hidden ones.</summary>
+        Protected ShownColumns As List(Of String)
         Private Adapter As Core.MyAdapter
         Private Data As DataSet
         Private LastSQL As String = ""
         Private LastConnectionID As Integer
-        Private LastValues() As Object
 
         Public Sub New()
             Controls.Add(DataGridView1)
@@ -40,30 +41,25 @@ Namespace Controls
         End Sub
 
         ''' <summary>
-        ''' Reads the rows of SQL, its "?" taking Values in order, and shows them.
+        ''' Reads the rows of SQL and shows those that IsOwnRow keeps.
         ''' </summary>
-        Protected Sub LoadData(ByVal SQL As String, ByVal ConnectionID As Integer, ByVal ParamArray Values() As Object)
+        Protected Sub LoadData(ByVal SQL As String, ByVal ConnectionID As Integer)
             LastSQL = SQL
             LastConnectionID = ConnectionID
-            LastValues = Values
             If Adapter IsNot Nothing Then Adapter.Dispose()
             Adapter = New Core.MyAdapter
-            Dim DbAdapter As Common.DbDataAdapter = Adapter.GetDbDataAdapter(SQL, CommandType.Text, ConnectionID, False)
+            Adapter.GetDbDataAdapter(SQL, CommandType.Text, ConnectionID, False)
             Data = New DataSet
-            If DbAdapter IsNot Nothing Then
-                For Each Value As Object In Values
-                    Dim Parameter As Common.DbParameter = DbAdapter.SelectCommand.CreateParameter()
-                    Parameter.Value = Value
-                    DbAdapter.SelectCommand.Parameters.Add(Parameter)
-                Next
-                Adapter.Fill(Data)
-            End If
+            Adapter.Fill(Data)
             If Adapter.CurrentError <> "" OrElse Data.Tables.Count = 0 Then
                 MsgBox(Adapter.CurrentError, MsgBoxStyle.Critical, Name)
                 Clear()
                 Return
             End If
             Dim Table As DataTable = Data.Tables(0)
+            For Each Row As DataRow In Table.Rows.Cast(Of DataRow)().Where(Function(r) Not IsOwnRow(r)).ToList()
+                Table.Rows.Remove(Row)
+            Next
             AddHandler Table.TableNewRow, Sub(sender As Object, e As DataTableNewRowEventArgs) NewRowDefaults(e.Row)
             DataGridView1.DataSource = Nothing
             DataGridView1.Columns.Clear()
@@ -85,12 +81,31 @@ Namespace Controls
                 GridColumn.Name = Column.ColumnName
                 GridColumn.DataPropertyName = Column.ColumnName
                 GridColumn.HeaderText = Column.ColumnName
-                GridColumn.Visible = Not HiddenColumns.Contains(Column.ColumnName, StringComparer.OrdinalIgnoreCase)
+                GridColumn.Visible = Not HiddenColumns.Contains(Column.ColumnName, StringComparer.OrdinalIgnoreCase) AndAlso (ShownColumns Is Nothing OrElse ShownColumns.Contains(Column.ColumnName, StringComparer.OrdinalIgnoreCase))
                 DataGridView1.Columns.Add(GridColumn)
             Next
             DataGridView1.DataSource = Table
             PageNavigator1.ShowLabel()
         End Sub
+
+        ''' <summary>
+        ''' Adds a row (the grid's own new row is not used: Mono's grid loses it) and moves to it.
+        ''' </summary>
+        Friend Sub AddRow()
+            If Data Is Nothing Then Return
+            Data.Tables(0).Rows.Add(Data.Tables(0).NewRow())
+            Dim Cell As DataGridViewCell = DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells.Cast(Of DataGridViewCell)().FirstOrDefault(Function(c) c.Visible)
+            If Cell IsNot Nothing Then DataGridView1.CurrentCell = Cell
+            DataGridView1.Focus()
+            PageNavigator1.ShowLabel()
+        End Sub
+
+        ''' <summary>
+        ''' Whether a row read by the query is shown (and saved); all here.
+        ''' </summary>
+        Protected Overridable Function IsOwnRow(ByVal Row As DataRow) As Boolean
+            Return True
+        End Function
 
         ''' <summary>
         ''' Values of a row that the user adds; none here.
@@ -103,8 +118,8 @@ Namespace Controls
             DataGridView1.DataSource = Nothing
         End Sub
 
-        Friend Sub Reload()
-            If LastSQL <> "" Then LoadData(LastSQL, LastConnectionID, LastValues)
+        Friend Overridable Sub Reload()
+            If LastSQL <> "" Then LoadData(LastSQL, LastConnectionID)
         End Sub
 
         ''' <summary>

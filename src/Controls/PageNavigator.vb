@@ -29,6 +29,7 @@ Namespace Controls
         Public Property DataGridView1 As DataGridView
 
         Private _PageDataGrid1 As PageDataGrid
+        Private _Pager_Exists As Boolean = True
         Private ReadOnly Buttons As New List(Of Button)
         Private ReadOnly Label1 As New Label With {.AutoSize = True, .Anchor = AnchorStyles.Left, .Margin = New Padding(6, 6, 6, 0)}
         Private ReadOnly ButtonEvents As New Dictionary(Of String, Action)(StringComparer.OrdinalIgnoreCase)
@@ -43,7 +44,7 @@ Namespace Controls
             Dim Names() As String = {"butFirst", "butPrev", "butNext", "butLast", "butNew", "butDelete", "butSave", "butRefresh", "butClose"}
             Dim Texts() As String = {"|<", "<", ">", ">|", "Новая", "Удалить", "Сохранить", "Обновить", "Закрыть"}
             For i As Integer = 0 To Names.Length - 1
-                Dim Button1 As New Button With {.Name = Names(i), .Text = Texts(i), .AutoSize = True, .Margin = New Padding(2), .UseVisualStyleBackColor = True}
+                Dim Button1 As New Button With {.Name = Names(i), .Text = Texts(i), .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Margin = New Padding(2), .UseVisualStyleBackColor = True}
                 AddHandler Button1.Click, AddressOf Button_Click
                 Buttons.Add(Button1)
                 Panel.Controls.Add(Button1)
@@ -68,9 +69,10 @@ Namespace Controls
         ''' </summary>
         Public Property Pager_Exists As Boolean
             Get
-                Return Label1.Visible
+                Return _Pager_Exists
             End Get
             Set(ByVal value As Boolean)
+                _Pager_Exists = value
                 Label1.Visible = value
                 For i As Integer = 0 To 3
                     Buttons(i).Visible = value
@@ -95,7 +97,6 @@ Namespace Controls
         ''' </summary>
         Public Sub SetButtonEvent(ByVal ButtonName As String, ByVal Action As Action)
             ButtonEvents(ButtonName) = Action
-            Buttons.Find(Function(b) String.Equals(b.Name, ButtonName, StringComparison.OrdinalIgnoreCase)).Visible = True
         End Sub
 
         Private Sub Button_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -190,15 +191,13 @@ Namespace Controls
 
         Private Sub NewRecord()
             If Card IsNot Nothing Then Throw New NotImplementedException("PageNavigator: новая запись карточки")
-            If DataGridView1 Is Nothing OrElse Not DataGridView1.AllowUserToAddRows Then Return
-            Dim Cell As DataGridViewCell = DataGridView1.Rows(DataGridView1.NewRowIndex).Cells.Cast(Of DataGridViewCell)().FirstOrDefault(Function(c) c.Visible)
-            If Cell IsNot Nothing Then DataGridView1.CurrentCell = Cell
+            If PageDataGrid1 IsNot Nothing Then PageDataGrid1.AddRow()
         End Sub
 
         Private Sub DeleteRecord()
             If Card IsNot Nothing Then Throw New NotImplementedException("PageNavigator: удаление записи карточки")
             If DataGridView1 Is Nothing OrElse DataGridView1.CurrentRow Is Nothing OrElse DataGridView1.CurrentRow.IsNewRow Then Return
-            DataGridView1.Rows.Remove(DataGridView1.CurrentRow)
+            CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             ShowLabel()
         End Sub
 
