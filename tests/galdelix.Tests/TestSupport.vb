@@ -76,4 +76,38 @@ Public Module TestSupport
         Return CType(Parent.Controls.Find(Name, True).First(), T)
     End Function
 
+    ''' <summary>
+    ''' Runs Open, which shows a form of type T (as a dialog or not), then Check on that form once it
+    ''' is shown, and closes it.
+    ''' </summary>
+    Public Sub WithForm(Of T As Form)(ByVal Open As Action, ByVal Check As Action(Of T))
+        Dim done As Boolean = False
+        Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                   If frm Is Nothing OrElse done Then Return
+                                   done = True
+                                   timer.Stop()
+                                   Try
+                                       Check(frm)
+                                   Catch ex As Exception
+                                       failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                   Finally
+                                       frm.Close()
+                                       frm.Dispose()
+                                   End Try
+                               End Sub
+        timer.Start()
+        Open()
+        Dim until As Date = Now.AddSeconds(60)
+        While Not done AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        timer.Dispose()
+        If failure IsNot Nothing Then failure.Throw()
+        Assert.True(done, GetType(T).Name & " did not open")
+    End Sub
+
 End Module
