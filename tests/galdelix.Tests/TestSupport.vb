@@ -94,6 +94,7 @@ Public Module TestSupport
                                    Catch ex As Exception
                                        failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
                                    Finally
+                                       DisposeNavigators(frm)
                                        frm.Close()
                                        frm.Dispose()
                                    End Try
@@ -108,6 +109,18 @@ Public Module TestSupport
         timer.Dispose()
         If failure IsNot Nothing Then failure.Throw()
         Assert.True(done, GetType(T).Name & " did not open")
+    End Sub
+
+    ''' <summary>
+    ''' A MyDataGridView keeps navigators outside its controls until it is painted, so the form does
+    ''' not dispose them; Mono's tool strip text box then fails in its finalizer when the test domain
+    ''' unloads, which ends the run. They are disposed here, while the display is there.
+    ''' </summary>
+    Private Sub DisposeNavigators(ByVal frm As Form)
+        For Each grid In frm.Controls.Find("MyDataGridView1", True).OfType(Of galdelix.MyDataGridView)()
+            grid.MyBindingNavigator1.Dispose()
+            CType(GetType(galdelix.MyDataGridView).GetField("pn", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(grid), Control).Dispose()
+        Next
     End Sub
 
 End Module
