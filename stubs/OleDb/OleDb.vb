@@ -568,41 +568,47 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(DayFunction))
             Registered = True
         End Sub
-
-        Function ToDate(ByVal value As Object, ByRef result As Date) As Boolean
-            If value Is Nothing OrElse IsDBNull(value) Then Return False
-            If TypeOf value Is Date Then result = CDate(value) : Return True
-            Return Date.TryParse(value.ToString(), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, result)
-        End Function
     End Module
+
+    ''' <summary>
+    ''' A Jet date function: the part of a stored date, Null when the value is no date.
+    ''' </summary>
+    Friend MustInherit Class JetDateFunction
+        Inherits SqliteFunction
+
+        Protected MustOverride Function Part(ByVal d As Date) As Integer
+
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Dim value As Object = args(0)
+            Dim d As Date
+            If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
+            If TypeOf value Is Date Then Return Part(CDate(value))
+            If Date.TryParse(value.ToString(), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then Return Part(d)
+            Return Nothing
+        End Function
+    End Class
 
     <SqliteFunction(Name:="year", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class YearFunction
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Date
-            If JetFunctions.ToDate(args(0), d) Then Return d.Year
-            Return Nothing
+        Inherits JetDateFunction
+        Protected Overrides Function Part(ByVal d As Date) As Integer
+            Return d.Year
         End Function
     End Class
 
     <SqliteFunction(Name:="month", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class MonthFunction
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Date
-            If JetFunctions.ToDate(args(0), d) Then Return d.Month
-            Return Nothing
+        Inherits JetDateFunction
+        Protected Overrides Function Part(ByVal d As Date) As Integer
+            Return d.Month
         End Function
     End Class
 
     <SqliteFunction(Name:="day", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class DayFunction
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Dim d As Date
-            If JetFunctions.ToDate(args(0), d) Then Return d.Day
-            Return Nothing
+        Inherits JetDateFunction
+        Protected Overrides Function Part(ByVal d As Date) As Integer
+            Return d.Day
         End Function
     End Class
 
