@@ -72,7 +72,7 @@ Namespace Controls
         End Function
 
         Private Function BoundControls(ByVal Table As DataTable) As List(Of Control)
-            Return AllControls(Me).Where(Function(c) (TypeOf c Is MyTextbox OrElse TypeOf c Is MyComboBox OrElse TypeOf c Is MyDateTimePicker OrElse TypeOf c Is CheckBox) AndAlso Table.Columns.Contains(ColumnOf(c))).ToList()
+            Return AllControls(Me).Where(Function(c) (TypeOf c Is TextBox OrElse TypeOf c Is MyComboBox OrElse TypeOf c Is MyDateTimePicker OrElse TypeOf c Is CheckBox) AndAlso Table.Columns.Contains(ColumnOf(c))).ToList()
         End Function
 
         ''' <summary>

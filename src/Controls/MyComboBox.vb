@@ -63,6 +63,24 @@ Namespace Controls
                 ConnectionID = View.ConnectionID
             End If
             Core.Fill.Combobox(Me, SQL, ConnectionID, My_IsAddBlankRow, My_IsAutoComplateMode)
+            If My_TypeCombobox = EnumTypeCombobox.Server AndAlso DataSource IsNot Nothing Then
+                ' A Server list offers the values of its view as plain entries, which take the
+                ' entries that a card adds (formКомпании.Категория_Enter); its text is the value.
+                Dim Values() As Object = CType(DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r(ValueMember)).ToArray()
+                DataSource = Nothing
+                DisplayMember = ""
+                ValueMember = ""
+                Items.AddRange(Values)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Enter ends a choice: Mono's box would pass it to its text box, which drops the chosen
+        ''' entry although its text stays shown.
+        ''' </summary>
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
         End Sub
 
         ''' <summary>

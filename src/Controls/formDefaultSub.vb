@@ -63,13 +63,22 @@ Namespace Controls
 
         ''' <summary>
         ''' The card shows another record: rows of the card's own SQL are of the former one and
-        ''' are dropped until the card loads them again; the others are read again.
+        ''' are dropped until the card loads them again, at once when the grid's tab is shown (the
+        ''' card builds that SQL when its tab is chosen); the others are read again.
         ''' </summary>
         Friend Sub ShowParentRows()
             If TableName = "" Then Return
             If SQL <> "" Then
                 TableName = ""
                 Clear()
+                Dim Page As Control = Parent
+                While Page IsNot Nothing AndAlso Not TypeOf Page Is TabPage
+                    Page = Page.Parent
+                End While
+                Dim Tabs As TabControl = If(Page Is Nothing, Nothing, TryCast(Page.Parent, TabControl))
+                If Tabs IsNot Nothing AndAlso Tabs.SelectedTab Is Page Then
+                    GetType(TabControl).GetMethod("OnSelectedIndexChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tabs, New Object() {EventArgs.Empty})
+                End If
             Else
                 Reload()
             End If

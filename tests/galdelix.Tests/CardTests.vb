@@ -51,6 +51,48 @@ Public Class CardTests
     End Sub
 
     <Fact>
+    Public Sub ShownTabFollowsThePagerAndCategoryTakesTheAddedEntry()
+        WithForm(Of formКомпании)(Sub() Press(master, "ButРеквизиты"),
+            Sub(card)
+                Dim pager As PageNavigator = Find(Of PageNavigator)(card, "PageNavigator1")
+                Dim category As ComboBox = Find(Of ComboBox)(card, "Категория")
+                category.Focus()
+                Application.DoEvents()
+                Assert.Equal(Find(Of Control)(card, "idФирмаСтрана").Text & "\" & Find(Of Control)(card, "idФирмаГород").Text, CStr(category.Items(category.Items.Count - 1)))
+                category.SelectedIndex = category.Items.IndexOf("Россия\Санкт-Петербург")
+                Save(card)
+                Assert.Equal("Россия\Санкт-Петербург", CStr(Scalar("SELECT Категория FROM [ФИРМЫ список] WHERE Номер=1")))
+                Find(Of TabControl)(card, "groupTabs").SelectedTab = Find(Of TabPage)(card, "Банки")
+                Dim grid As formDefaultSub = Find(Of formDefaultSub)(card, "FormDefaultSub_Банки")
+                For Each move As String In {"butNext", "butPrev", "butNext"}
+                    Press(pager, move)
+                    Dim id As String = Find(Of Control)(card, "idФирма").Text
+                    Assert.Equal(CLng(Scalar("SELECT count(*) FROM [ФИРМЫ банки] WHERE idФирма=?", id)), CLng(grid.DataGridView1.Rows.Count))
+                Next
+                Press(grid, "butNew")
+                grid.DataGridView1.Rows(grid.DataGridView1.Rows.Count - 1).Cells("БанкИмя").Value = "Новый банк"
+                Save(card)
+                Assert.Equal(Find(Of Control)(card, "idФирма").Text, CStr(Scalar("SELECT idФирма FROM [ФИРМЫ банки] WHERE БанкИмя='Новый банк'")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChartOfAccountsSavesAnEntryEndedWithEnter()
+        WithForm(Of formАнализПланСчетов)(Sub() MyEvents.OpenFormByTag("formАнализПланСчетов", New Object() {New PageNavigator, "edit"}),
+            Sub(card)
+                Dim kind As ComboBox = Find(Of ComboBox)(card, "idАктивПассив")
+                Dim shown As Integer = kind.SelectedIndex
+                ' The keys as the window receives them: Up pressed, then Enter typed.
+                Dim receive As Reflection.MethodInfo = GetType(ComboBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                receive.Invoke(kind, New Object() {Message.Create(kind.Handle, &H100, New IntPtr(Keys.Up), IntPtr.Zero)})
+                receive.Invoke(kind, New Object() {Message.Create(kind.Handle, &H102, New IntPtr(Keys.Enter), IntPtr.Zero)})
+                Assert.Equal(shown - 1, kind.SelectedIndex)
+                Save(card)
+                Assert.Equal(CStr(kind.SelectedValue), CStr(Scalar("SELECT idАктивПассив FROM [АНАЛИЗ план_счетов] WHERE idСчет=?", Find(Of Control)(card, "idСчет").Text)))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DetailsWithoutCompanyOneShowTheMessage()
         Query("UPDATE [ФИРМЫ список] SET Номер=2 WHERE Номер=1")
         Answering(DialogResult.OK, Sub() Press(master, "ButРеквизиты"))
@@ -76,8 +118,12 @@ Public Class CardTests
                 Dim example As DataRow = Query("SELECT СчетДебет, idГруппа FROM [АНАЛИЗ примеры] WHERE idПример=?", CType(list.Items(1), DataRowView)(0)).Rows(0)
                 list.SelectedIndex = 1
                 Assert.Equal(CStr(example(0)), CStr(Find(Of ComboBox)(card, "СчетДебет").SelectedValue))
+                ' The import fields are plain text boxes named after their columns.
+                Assert.Equal(CStr(Scalar("SELECT ИмпортКомпьютер FROM [АНАЛИЗ проводки] WHERE idПроводка=?", current)), Find(Of Control)(card, "ИмпортКомпьютер").Text)
+                Find(Of Control)(card, "ИмпортПользователь").Text = "Иванов"
                 Save(card)
                 Assert.Equal(example.ItemArray.Select(Function(v) CStr(v)), Query("SELECT СчетДебет, idГруппа FROM [АНАЛИЗ проводки] WHERE idПроводка=?", current).Rows(0).ItemArray.Select(Function(v) CStr(v)))
+                Assert.Equal("Иванов", CStr(Scalar("SELECT ИмпортПользователь FROM [АНАЛИЗ проводки] WHERE idПроводка=?", current)))
             End Sub)
     End Sub
 
