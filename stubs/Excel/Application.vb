@@ -129,8 +129,12 @@ Public Class Workbook
         End Get
     End Property
 
-    ''' <summary>Writes the workbook to a new file, in the format it was opened in (.xls HSSF, .xlsx XSSF).</summary>
+    ''' <summary>
+    ''' Computes the workbook's formulas, as Excel does, so that the file holds their values, and
+    ''' writes it to a new file, in the format it was opened in (.xls HSSF, .xlsx XSSF).
+    ''' </summary>
     Public Sub SaveAs(ByVal Filename As String)
+        Book.GetCreationHelper().CreateFormulaEvaluator().EvaluateAll()
         Using fs As New FileStream(Filename, FileMode.Create, FileAccess.Write)
             Book.Write(fs, True)
         End Using

@@ -18,7 +18,7 @@ Public Class BalanceWorkbookTests
     End Sub
 
     ''' <summary>
-    ''' The rows of a workbook's sheet, each with its cell texts joined by "|".
+    ''' The rows of a workbook's sheet, each with its cell texts (a formula's value) joined by "|".
     ''' </summary>
     Private Function Sheet(ByVal File As String, ByVal Index As Integer) As List(Of String)
         Using stream As New IO.FileStream(File, IO.FileMode.Open, IO.FileAccess.Read)
@@ -27,7 +27,7 @@ Public Class BalanceWorkbookTests
             For r As Integer = 0 To sh.LastRowNum
                 Dim row As IRow = sh.GetRow(r)
                 If row Is Nothing Then Continue For
-                result.Add(String.Join("|", row.Cells.Select(Function(c) If(c.CellType = CellType.Numeric, c.NumericCellValue.ToString(), c.ToString()))))
+                result.Add(String.Join("|", row.Cells.Select(Function(c) If(c.CellType = CellType.Numeric OrElse c.CellType = CellType.Formula, c.NumericCellValue.ToString(), c.ToString()))))
             Next
             Return result
         End Using
@@ -58,6 +58,18 @@ Public Class BalanceWorkbookTests
         Dim loss As Double = CDbl(Scalar("SELECT total(ДокСумма) FROM [Отчет_оФинансовыхРезультатахQry] WHERE Год=?", LastYear - 1))
         Assert.True(profit > 0 AndAlso loss < 0)
         Assert.Equal({"", CStr(CLng(profit / 1000)), "", "(", CStr(CLng(-loss / 1000)), ")"}, Line(results, 2400).Skip(3).Take(6).ToArray())
+        For Each c As Integer In {3, 6}
+            Dim Shown = Function(Rows As List(Of String), Code As Integer) Val(Line(Rows, Code)(c))
+            For Each t As Integer In {1100, 1200, 1300, 1400, 1500}
+                Assert.Equal(balance.Select(Function(r) r.Split("|"c)).Where(Function(r) r.Length > 6 AndAlso Val(r(2)) > t AndAlso Val(r(2)) < t + 100).Sum(Function(r) Val(r(c))), Shown(balance, t))
+            Next
+            Assert.Equal(Shown(balance, 1600), Shown(balance, 1100) + Shown(balance, 1200))
+            Assert.Equal(Shown(balance, 1700), Shown(balance, 1300) + Shown(balance, 1400) + Shown(balance, 1500))
+            Assert.Equal(Shown(results, 2110) - Shown(results, 2120), Shown(results, 2100))
+            Assert.Equal(Shown(results, 2100) - Shown(results, 2210) - Shown(results, 2220), Shown(results, 2200))
+            Assert.Equal(Shown(results, 2200) + {2310, 2320, 2340}.Sum(Function(k) Shown(results, k)) - Shown(results, 2330) - Shown(results, 2350), Shown(results, 2300))
+            Assert.Equal(Shown(results, 2300) - Shown(results, 2410), If(Line(results, 2400)(c) = "(", -1, 1) * Val(Line(results, 2400)(c + 1)))
+        Next
         Assert.Contains(CStr(Scalar("SELECT Фирма FROM [ФИРМЫ список] WHERE Номер=1")), String.Join("|", balance))
         Assert.Contains("На 31 декабря 20|" & (LastYear Mod 100) & "|г.|На 31 декабря 20|" & ((LastYear - 1) Mod 100) & "|г.", String.Join(vbLf, balance))
     End Sub
