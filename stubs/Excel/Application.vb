@@ -10,7 +10,18 @@ Imports NPOI.SS.Util
 <ProgId("Excel.Application")>
 Public Class Application
     Public Property WindowState As Long
+    Private mVisible As Boolean
+
+    ''' <summary>Visible = True shows the workbook: its file, the one saved last, goes to the desktop's opener.</summary>
     Public Property Visible As Boolean
+        Get
+            Return mVisible
+        End Get
+        Set(ByVal v As Boolean)
+            If v AndAlso Not mVisible AndAlso Book IsNot Nothing Then Process.Start(Book.File)
+            mVisible = v
+        End Set
+    End Property
     Public ReadOnly Property Workbooks As New Workbooks(Me)
 
     Friend Book As Workbook
@@ -109,7 +120,7 @@ Public Class Workbooks
     Public Function Open(ByVal Filename As String) As Workbook
         Dim b As Workbook
         Using fs As New FileStream(Filename, FileMode.Open, FileAccess.Read)
-            b = New Workbook(WorkbookFactory.Create(fs))
+            b = New Workbook(WorkbookFactory.Create(fs), Filename)
         End Using
         App.Activate(b, b.Book.ActiveSheetIndex)
         Return b
@@ -118,9 +129,11 @@ End Class
 
 Public Class Workbook
     Friend ReadOnly Book As IWorkbook
+    Friend File As String
 
-    Friend Sub New(ByVal book As IWorkbook)
+    Friend Sub New(ByVal book As IWorkbook, ByVal file As String)
         Me.Book = book
+        Me.File = file
     End Sub
 
     Friend ReadOnly Property Version As NPOI.SS.SpreadsheetVersion
@@ -135,6 +148,7 @@ Public Class Workbook
     ''' </summary>
     Public Sub SaveAs(ByVal Filename As String)
         Book.GetCreationHelper().CreateFormulaEvaluator().EvaluateAll()
+        File = Filename
         Using fs As New FileStream(Filename, FileMode.Create, FileAccess.Write)
             Book.Write(fs, True)
         End Using

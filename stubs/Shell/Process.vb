@@ -1,5 +1,6 @@
-' Stand-in for the Windows shell behind Process.Start, compiled as source into galdelix: declared as
-' System.Diagnostics.Process in the program's own source, it is what the program's Process means.
+' Stand-in for the Windows shell behind Process.Start, compiled as source into galdelix and into the
+' Excel stand-in: declared as System.Diagnostics.Process in their own source, it is what their
+' Process means.
 ' The program opens a file or a web address with Process.Start(path or URL) and shows a folder with
 ' Process.Start("explorer.exe", folder). Mono 6.8 here does neither: its shell execute does not fall
 ' back to xdg-open ("Cannot find the specified file" for a URL, "Access denied" for a document), and
