@@ -158,4 +158,35 @@ Public Class ImportTests
         Assert.Equal("76|3;60|1", String.Join(";", Query("SELECT СчетДебет, idСтатусДокумента FROM [АНАЛИЗ проводки] WHERE ИмпортID IN (9003, 9001) ORDER BY ИмпортID DESC").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
     End Sub
 
+    ''' <summary>
+    ''' The texts of each tab leave its buttons their full height inside the tab (the .resx texts
+    ''' once pressed Очистка's last button to a pixel).
+    ''' </summary>
+    <Fact>
+    Public Sub EveryTabShowsItsButtonsInFull()
+        MakeStatement(KnownAndNew())
+        Dim frm As New formИмпортИзExcel With {.IsCallerFormMaster = True}
+        Dim tabs = Find(Of TabControl)(frm, "GroupTabs")
+        Dim seen As New List(Of String), cut As New List(Of String)
+        Answering(DialogResult.OK, Sub()
+                                       frm.Show()
+                                       For Each page As TabPage In tabs.TabPages
+                                           tabs.SelectedTab = page
+                                           Application.DoEvents()
+                                           For Each b As Button In Buttons(page)
+                                               seen.Add(b.Name)
+                                               Dim shown = page.RectangleToClient(b.Parent.RectangleToScreen(b.Bounds))
+                                               If b.Height < b.PreferredSize.Height OrElse Not page.ClientRectangle.Contains(shown) Then cut.Add(b.Name)
+                                           Next
+                                       Next
+                                   End Sub)
+        frm.Dispose()
+        Assert.Contains("ButUpdateFields", seen)
+        Assert.Empty(cut)
+    End Sub
+
+    Private Function Buttons(ByVal Parent As Control) As IEnumerable(Of Button)
+        Return Parent.Controls.OfType(Of Button)().Where(Function(b) b.Visible).Concat(Parent.Controls.Cast(Of Control)().SelectMany(Function(c) Buttons(c)))
+    End Function
+
 End Class
