@@ -79,8 +79,13 @@ Public Class Balans
                 tblBal.Rows.Add(drBalР)
             Next
             Dim iolCount As Integer = myadp.Update(dsBal)
+            ' Update failures are reported through CurrentError rather than as an exception.
+            If myadp.CurrentError <> "" Then
+                СозданиеСальдоПоСчетам = "Создание сальдо по счетам. Ошибка: " & myadp.CurrentError
+            Else
+                СозданиеСальдоПоСчетам = "Создание сальдо по счетам: OK, создано: " & iolCount
+            End If
             myadp.Dispose()
-            СозданиеСальдоПоСчетам = "Создание сальдо по счетам: OK, создано: " & iolCount
 
         Catch ex As Exception
             СозданиеСальдоПоСчетам = "Создание сальдо по счетам. Ошибка: " & ex.ToString

@@ -68,10 +68,9 @@ Public Class FormMaster
 
     Private Function GetFilterDates(Optional ByVal FieldName As String = "") As String
         Try
-            ' Year, month and day are each bounded separately by the matching parts of Date1 and
-            ' Date2. For example, Date1 = 1 Jan and Date2 = 31 Dec of one year give year within
-            ' that year, month 1..12 and day 1..31.
-            Dim Filtr = " (year([Дата])>=" & Year(CDate(Date1.Value)) & " AND Year([Дата])<=" & Year(CDate(Date2.Value)) & ")  AND (month([Дата])>=" & Month(CDate(Date1.Value)) & " AND month([Дата])<=" & Month(CDate(Date2.Value)) & ")  AND (Day([Дата])>=" & DatePart(DateInterval.Day, CDate(Date1.Value)) & " AND day([Дата])<=" & DatePart(DateInterval.Day, CDate(Date2.Value)) & ") "
+            ' The day of [Дата] as the number yyyymmdd lies between those of Date1 and Date2, so
+            ' 15 Mar to 10 Apr, or a period over a year end, takes every day between them.
+            Dim Filtr = " (year([Дата])*10000+month([Дата])*100+day([Дата]) BETWEEN " & Format(CDate(Date1.Value), "yyyyMMdd") & " AND " & Format(CDate(Date2.Value), "yyyyMMdd") & ") "
             ' Any non-empty FieldName switches the column to дата_докум; the value itself is never
             ' used.
             If FieldName <> "" Then
@@ -143,9 +142,9 @@ Public Class FormMaster
     End Sub
     Private Function GetFilterСальдо() As String
         Try
-            ' Сальдо rows carry only Год and Месяц, so days are ignored and whole months inside
-            ' the bounds are matched.
-            Return " ([Год]>=" & Year(CDate(Date1.Value)) & " AND [Год]<=" & Year(CDate(Date2.Value)) & ")  AND ([Месяц]>=" & Month(CDate(Date1.Value)) & " AND [Месяц]<=" & Month(CDate(Date2.Value)) & ")"
+            ' Сальдо rows carry only Год and Месяц, so days are ignored and the months from Date1's
+            ' to Date2's, as the number yyyymm, are matched, also over a year end.
+            Return " ([Год]*100+[Месяц] BETWEEN " & Format(CDate(Date1.Value), "yyyyMM") & " AND " & Format(CDate(Date2.Value), "yyyyMM") & ")"
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return ""

@@ -97,12 +97,17 @@ Public Class FormРасчеты
     End Sub
 
     ''' <summary>
-    ''' Shows the collected text and closes the dialog, so it serves one run.
+    ''' Shows the collected text, with the error that stopped the run if one did, and closes the
+    ''' dialog, so it serves one run.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
 
         PictureBox1.Visible = False
-        MsgBox(MsgJOB, MsgBoxStyle.Information, "Расчет итогов")
+        If e.Error Is Nothing Then
+            MsgBox(MsgJOB, MsgBoxStyle.Information, "Расчет итогов")
+        Else
+            MsgBox(MsgJOB & "Ошибка: " & e.Error.Message, MsgBoxStyle.Critical, "Расчет итогов")
+        End If
         Me.Close()
 
     End Sub

@@ -31,7 +31,8 @@ L0:
         Try
             Call Debug_Print("ReportMsExcel. OpenReport.", "НАЧАЛО")
 
-            Dim newFile = Replace(fileXLS, ".xls", "_очищен.xls")
+            ' "<name>_очищен<extension>" beside the file, whatever the extension and its case.
+            Dim newFile = IO.Path.Combine(IO.Path.GetDirectoryName(fileXLS), IO.Path.GetFileNameWithoutExtension(fileXLS) & "_очищен" & IO.Path.GetExtension(fileXLS))
 
             If Not System.IO.File.Exists(fileXLS) Then
                 Dim Text As String = "Проверьте: " & Chr(13) & Chr(10) & FileXLS
@@ -104,6 +105,7 @@ L0:
             Return newFile
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Очистка файла Excel")
+            If AppExcel IsNot Nothing Then AppExcel.Quit()
         End Try
 
         ' Reached only after an exception, returning an empty path.

@@ -90,11 +90,12 @@ Public Class MsExcelImportSheetBank
             If SheetName.StartsWith("{") Then
                 Dim i As Integer = CInt(SheetName.Substring(1, SheetName.Length - 2))
 
-                SheetName = hash.Keys.Cast(Of Object)().ElementAt(i)
+                ' Sheets are counted in the order of their names, as the Jet provider lists them.
+                SheetName = hash.Keys.Cast(Of String)().OrderBy(Function(k) k).ElementAt(i)
             Else
 
                 If SheetName = "" Then
-                    SheetName = hash(hash.Keys.Cast(Of Object)().ElementAt(0))
+                    SheetName = hash(hash.Keys.Cast(Of String)().OrderBy(Function(k) k).ElementAt(0))
                 Else
                     If InStr(SheetName, "$") = 0 Then SheetName = SheetName & "$"
                     If InStr(SheetName, " ") <> 0 Then SheetName = "'" & SheetName & "'"
@@ -105,19 +106,21 @@ Public Class MsExcelImportSheetBank
             If hash.ContainsKey(SheetName) = False Then Return Nothing
 
             Dim connectionString As String = GetConnectionString(FilePath, IsHeader)
-            Dim connection As OleDbConnection = New OleDbConnection(connectionString)
-            Dim command As OleDbCommand = New OleDbCommand
-            Dim Adapster As OleDbDataAdapter = New OleDbDataAdapter
-            Dim Tables As DataTable = New DataTable
+            ' The workbook's connection is closed also when the fill fails.
+            Using connection As OleDbConnection = New OleDbConnection(connectionString)
+                Dim command As OleDbCommand = New OleDbCommand
+                Dim Adapster As OleDbDataAdapter = New OleDbDataAdapter
+                Dim Tables As DataTable = New DataTable
 
-            command.Connection = connection
-            connection.Open()
-            command.CommandText = "SELECT * From [" & SheetName & "]" & strFilter
-            Adapster.SelectCommand = command
-            Adapster.Fill(Tables)
-            Tables.TableName = SheetName
-            connection.Close()
-            Return Tables
+                command.Connection = connection
+                connection.Open()
+                command.CommandText = "SELECT * From [" & SheetName & "]" & strFilter
+                Adapster.SelectCommand = command
+                Adapster.Fill(Tables)
+                Tables.TableName = SheetName
+                connection.Close()
+                Return Tables
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "LoadExcelTable")
         End Try
@@ -421,7 +424,8 @@ Public Class MsExcelImportSheetBank
     Public Function GetСумма(r As Object) As Double
         GetСумма = 0
         Try
-            Return r("дебет") + r("кредит")
+            ' An empty debit or credit cell counts as 0.
+            Return Core.INIT.nz(r("дебет"), 0) + Core.INIT.nz(r("кредит"), 0)
         Catch ex As Exception
             MsgBox(ex.ToString, vbCritical, "GetСумма")
         End Try
@@ -504,6 +508,8 @@ Public Class MsExcelImportSheetBank
 
         Catch ex As Exception
             MsgBox(ex.ToString, vbCritical, "Save_DataTable")
+            ' The rows changed before the error are not saved.
+            TableDb.RejectChanges()
         End Try
     End Sub
 

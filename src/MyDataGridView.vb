@@ -26,6 +26,6 @@ Public Class MyDataGridView
     End Sub
 
     Private Sub MyDataGridView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Controls.Add(pn)
+        If Not Controls.Contains(pn) Then Controls.Add(pn)
     End Sub
 End Class

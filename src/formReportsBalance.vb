@@ -151,6 +151,7 @@ Public Class formReportsBalance
 
             If ds.Tables.Count = 0 Then
                 MsgBox("Нет данных. Проверьте соединение и запрос: " & ReportQuery & "." & Core.INIT.ErrorText, MsgBoxStyle.Critical, "Form_OpenReports.LoadForumData")
+                Return Nothing
             End If
 
             Return ds.Tables.Item(0)
@@ -206,8 +207,9 @@ Public Class formReportsBalance
 
             AddHandler ReportViewer1.LocalReport.SubreportProcessing, AddressOf LocalReport_SubreportProcessingForum
 
-            If Dataset_Subreport(0) IsNot Nothing Then Dataset_Subreport(0).Dispose()
-            If Dataset_Subreport(1) IsNot Nothing Then Dataset_Subreport(1).Dispose()
+            ' The subreports' cached tables are dropped, so this report's subreports query anew.
+            If Dataset_Subreport(0) IsNot Nothing Then Dataset_Subreport(0).Dispose() : Dataset_Subreport(0) = Nothing
+            If Dataset_Subreport(1) IsNot Nothing Then Dataset_Subreport(1).Dispose() : Dataset_Subreport(1) = Nothing
         Else
             ComboBoxChooseReport.Text = "[Выберите отчет]"
             Exit Sub
@@ -255,9 +257,9 @@ Public Class formReportsBalance
 
             Dim foundRows() As DataRow = mydt.Select(ParamFilter)
 
-            ' CopyToDataTable throws on an empty row set, so when nothing matches the whole
-            ' unfiltered table is returned instead.
-            If foundRows.Length = 0 Then Return mydt
+            ' CopyToDataTable throws on an empty row set, so when nothing matches an empty table of
+            ' the same columns is returned instead.
+            If foundRows.Length = 0 Then Return mydt.Clone()
 
             Return foundRows.CopyToDataTable()
 

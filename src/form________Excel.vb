@@ -61,12 +61,13 @@ Public Class formИмпортИзExcel
             GroupTabs_SelectedIndexChanged(Nothing, Nothing)
             ' Index 3 is the Настройка tab, so the wizard runs with three tabs.
             GroupTabs.TabPages.RemoveAt(3)
-            ' The default period is the whole previous calendar year: 1 Jan to 31 Dec of Y-1.
-            ButPrevYear_Click(Nothing, Nothing)
             'Обновление списка годов
             For y As Integer = CInt(Now.Year) To CInt(Now.Year - 10) Step -1
                 ListBoxГод.Items.Add(y)
             Next
+            ' The default period is the whole previous calendar year: 1 Jan to 31 Dec of Y-1, with
+            ' Y-1 selected in the year list filled above.
+            ButPrevYear_Click(Nothing, Nothing)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "formИмпортИзExcel_Load")
@@ -130,10 +131,13 @@ Public Class formИмпортИзExcel
     End Sub
     ''' <summary>
     ''' The folder is rescanned each time the combo gets focus, so files saved since the last scan
-    ''' appear.
+    ''' appear; the chosen file and sheet stay chosen.
     ''' </summary>
     Private Sub FileNameExcel_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsExcelFileName.Enter
+        Dim SelectedFile As Object = MsExcelFileName.SelectedValue
+        Dim SelectedSheet As String = MsExcelSheet.Text
         AddExcelFiles()
+        If SelectedFile IsNot Nothing Then MsExcelFileName.SelectedValue = SelectedFile : MsExcelSheet.Text = SelectedSheet
 
     End Sub
     ''' <summary>
@@ -275,7 +279,8 @@ Public Class formИмпортИзExcel
                     Dim MsExcel As New MsExcelImportSheetBank
                     Dim SheetList As Hashtable = MsExcel.LoadExcelSheets(doc1.Key)
                     MsExcelSheet.Items.Clear()
-                    For Each item As String In SheetList.Keys
+                    ' The sheets are listed in the order of their names, as the Jet provider lists them.
+                    For Each item As String In SheetList.Keys.Cast(Of String)().OrderBy(Function(k) k)
                         MsExcelSheet.Items.Add(item)
                     Next
 
@@ -340,7 +345,7 @@ Public Class formИмпортИзExcel
     End Sub
 
     Private Sub ButOpenFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOpenFolder.Click
-        Dim myProcess As Process = Process.Start("explorer.exe", MsExcelFolder.Text)
+        Dim myProcess As Process = Process.Start("explorer.exe", GetFolder)
         myProcess.WaitForExit()
         myProcess.Dispose()
     End Sub
@@ -492,15 +497,13 @@ Public Class formИмпортИзExcel
     Private Function GetFilterDates(Optional ByVal FieldName As String = "") As String
         Try
             'Фильтруем строки
-            Dim strWHERE As String = " (year([Дата])>=" + CStr(Year(CDate(Date1.Value))) + _
-                " AND Year([Дата])<=" + CStr(Year(CDate(Date2.Value))) + ") " + _
-                " AND (month([Дата])>=" + CStr(Month(CDate(Date1.Value))) + _
-                " AND month([Дата])<=" + CStr(Month(CDate(Date2.Value))) + ") " + _
-                " AND (Day([Дата])>=" + CStr(DatePart(DateInterval.Day, CDate(Date1.Value))) + _
-                " AND day([Дата])<=" + CStr(DatePart(DateInterval.Day, CDate(Date2.Value))) + ") "
+            ' The day of [Дата] as the number yyyymmdd lies between those of Date1 and Date2.
+            Dim strWHERE As String = " (year([Дата])*10000+month([Дата])*100+day([Дата])" + _
+                " BETWEEN " + Format(CDate(Date1.Value), "yyyyMMdd") + _
+                " AND " + Format(CDate(Date2.Value), "yyyyMMdd") + ") "
 
             If FieldName <> "" Then
-                ' Any non-empty FieldName gives дата_докум. All six references are spelled
+                ' Any non-empty FieldName gives дата_докум. All three references are spelled
                 ' "[Дата]" exactly, because String.Replace is case-sensitive.
                 strWHERE = strWHERE.Replace("Дата", "дата_докум")
             End If

@@ -176,9 +176,11 @@ Partial Public Class formАнализПроводки
         ' The current record is saved first because reloading the form would discard unsaved
         ' edits.
         PageNavigator1.Record_Save(False)
-        ' The current entry is excluded, so repeated clicks move on to the next zero-account
-        ' entry. When none is left, the card stays where it is.
-        Dim Row As DataRow = galdelix.Core.INIT.Dlookup("АНАЛИЗ проводки", strFilter & " and idПроводка<>" & idПроводка.Text)
+        ' The next zero-account entry after the current one is taken, and after the last one the
+        ' first again, so repeated clicks go through all of them. When no other is left, the card
+        ' stays where it is.
+        Dim Row As DataRow = galdelix.Core.INIT.Dlookup("АНАЛИЗ проводки", strFilter & " and idПроводка>" & idПроводка.Text)
+        If Row Is Nothing Then Row = galdelix.Core.INIT.Dlookup("АНАЛИЗ проводки", strFilter & " and idПроводка<>" & idПроводка.Text)
         Dim intID As Integer
         If Row IsNot Nothing Then intID = Row("idПроводка") Else intID = idПроводка.Text
 
@@ -208,17 +210,23 @@ Partial Public Class formАнализПроводки
         If Not StartLoad Then
 
             ' StartLoad is raised so that setting СчетДебет does not refill the lists and
-            ' resetting SelectedIndex does not re-enter this handler.
+            ' resetting SelectedIndex does not re-enter this handler; it is lowered again even
+            ' after an error.
             StartLoad = True
-            Dim ListValue As Integer = ListBoxДебет.SelectedValue
-            Dim DatRow As DataRow = galdelix.Core.INIT.Dlookup("АНАЛИЗ примеры", "idПример=" & ListValue)
-            If DatRow IsNot Nothing Then
-                СчетДебет.SelectedValue = DatRow("СчетДебет")
-                ' Returning to index 0 lets the same example be picked again.
-                ListBoxДебет.SelectedIndex = 0
-                idГруппа.SelectedValue = DatRow("idГруппа")
-            End If
-            StartLoad = False
+            Try
+                Dim ListValue As Integer = ListBoxДебет.SelectedValue
+                Dim DatRow As DataRow = galdelix.Core.INIT.Dlookup("АНАЛИЗ примеры", "idПример=" & ListValue)
+                If DatRow IsNot Nothing Then
+                    СчетДебет.SelectedValue = DatRow("СчетДебет")
+                    ' Returning to index 0 lets the same example be picked again.
+                    ListBoxДебет.SelectedIndex = 0
+                    idГруппа.SelectedValue = DatRow("idГруппа")
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ListBoxДебет")
+            Finally
+                StartLoad = False
+            End Try
 
         End If
     End Sub
@@ -237,9 +245,10 @@ Partial Public Class formАнализПроводки
                     idГруппа.SelectedValue = DatRow("idГруппа")
                 End If
 
-                StartLoad = False
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ListBoxКредит")
+            Finally
+                StartLoad = False
             End Try
 
 
