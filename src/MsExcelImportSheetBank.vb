@@ -338,7 +338,7 @@ Public Class MsExcelImportSheetBank
             If flag = "" Then
                 strТело = r("контрагент_инн") & ""
                 strСчет = r("контрагент_счет") & ""
-            ElseIf r(flag) <> 0 Then
+            ElseIf Core.INIT.nz(r(flag), 0) <> 0 Then
                 strТело = r("контрагент_инн") & ""
                 strСчет = r("контрагент_счет") & ""
             Else
@@ -377,7 +377,7 @@ Public Class MsExcelImportSheetBank
     Public Function GetКонтрагент(r As Object, flag As String) As String
         Try
 
-            If r(flag) <> 0 Then
+            If Core.INIT.nz(r(flag), 0) <> 0 Then
                 Return r("контрагент_наименование") & ""
             Else
                 Return r("клиент_наименование") & ""
@@ -410,7 +410,7 @@ Public Class MsExcelImportSheetBank
                 End If
 
             Next
-            If r(flag) = 0 Then
+            If Core.INIT.nz(r(flag), 0) = 0 Then
                 Return "51.1"
             Else
                 Return "0"

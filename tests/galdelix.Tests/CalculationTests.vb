@@ -83,4 +83,13 @@ Public Class CalculationTests
         Assert.DoesNotContain("OK", balances)
     End Sub
 
+    <Fact>
+    Public Sub BalancesThatCannotBeSavedGiveTheErrorText()
+        Query("CREATE TRIGGER [нет записи] BEFORE INSERT ON [АНАЛИЗ сальдо] BEGIN SELECT RAISE(ABORT, 'сальдо не записано'); END")
+        Dim balances As String = ""
+        Answering(DialogResult.OK, Sub() balances = New Balans().СозданиеСальдоПоСчетам())
+        Assert.StartsWith("Создание сальдо по счетам. Ошибка: ", balances)
+        Assert.Contains("сальдо не записано", balances)
+    End Sub
+
 End Class

@@ -21,15 +21,19 @@ Public Class FormMasterTests
         frm.Dispose()
     End Sub
 
-    ' The service tab's period is narrowed to November and December of the previous year.
+    ' The service tab's period is narrowed to days that do not start or end a month.
     Private Const inPeriod As String = "(Дата>=? AND Дата<?)"
+    Private First, Last As Date
 
-    Private Sub NarrowPeriod()
-        Find(Of DateTimePicker)(frm, "Date1").Value = New Date(LastYear, 11, 1)
+    Private Sub NarrowPeriod(ByVal FirstDay As Date, ByVal LastDay As Date)
+        First = FirstDay
+        Last = LastDay
+        Find(Of DateTimePicker)(frm, "Date1").Value = First
+        Find(Of DateTimePicker)(frm, "Date2").Value = Last
     End Sub
 
     Private Function CountOf(ByVal Where As String) As Long
-        Dim Values() As Object = If(Where.Contains("?"), New Object() {LastYear & "-11-01", LastYear + 1 & "-01-01"}, New Object() {})
+        Dim Values() As Object = If(Where.Contains("?"), New Object() {First.ToString("yyyy-MM-dd"), Last.AddDays(1).ToString("yyyy-MM-dd")}, New Object() {})
         Return CLng(Scalar("SELECT count(*) FROM [АНАЛИЗ проводки] WHERE " & Where, Values))
     End Function
 
@@ -54,7 +58,7 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub ReplaceStatusChangesOnlyThatStatusInsideThePeriod()
-        NarrowPeriod()
+        NarrowPeriod(New Date(LastYear, 10, 20), New Date(LastYear, 12, 5))
         Dim from1 As Long = CountOf("idСтатусДокумента=1 AND " & inPeriod)
         Dim to3 As Long = CountOf("idСтатусДокумента=3 AND " & inPeriod)
         Dim outside1 As Long = CountOf("idСтатусДокумента=1 AND NOT " & inPeriod)
@@ -71,7 +75,7 @@ Public Class FormMasterTests
 
     <Fact>
     Public Sub DeleteByStatusRemovesOnlyThatStatusInsideThePeriod()
-        NarrowPeriod()
+        NarrowPeriod(New Date(LastYear, 10, 20), New Date(LastYear, 12, 5))
         Dim others As Long = CountOf("NOT (idСтатусДокумента=1 AND " & inPeriod & ")")
         Click("ButDeleteRecords", DialogResult.OK)
         Assert.Equal(0, CountOf("idСтатусДокумента=1 AND " & inPeriod))
@@ -79,15 +83,16 @@ Public Class FormMasterTests
     End Sub
 
     <Fact>
-    Public Sub DeleteForPeriodRemovesPostingsAndBalancesOfThePeriodOnly()
-        NarrowPeriod()
+    Public Sub DeleteForPeriodOverAYearEndRemovesPostingsAndBalancesOfThePeriodOnly()
+        NarrowPeriod(New Date(LastYear - 1, 11, 20), New Date(LastYear, 2, 5))
         Dim others As Long = CountOf("NOT " & inPeriod)
-        Query("INSERT INTO [АНАЛИЗ сальдо] (Год, Месяц, Субсчет) VALUES (?, 11, '51.1'), (?, 5, '51.1'), (?, 11, '51.1')", LastYear, LastYear, LastYear - 1)
+        Assert.True(CountOf(inPeriod) > 0)
+        Query("INSERT INTO [АНАЛИЗ сальдо] (Год, Месяц, Субсчет) VALUES (?, 10, '51.1'), (?, 11, '51.1'), (?, 2, '51.1'), (?, 3, '51.1')", LastYear - 1, LastYear - 1, LastYear, LastYear)
         Click("ButDeleteRecordsALL", DialogResult.OK)
         Assert.Equal(0, CountOf(inPeriod))
         Assert.Equal(others, CountOf("1=1"))
         Dim left = Query("SELECT Год, Месяц FROM [АНАЛИЗ сальдо] ORDER BY Год, Месяц").Rows.Cast(Of DataRow).Select(Function(r) r("Год") & "-" & r("Месяц"))
-        Assert.Equal({LastYear - 1 & "-11", LastYear & "-5"}, left)
+        Assert.Equal({LastYear - 1 & "-10", LastYear & "-3"}, left)
     End Sub
 
 End Class

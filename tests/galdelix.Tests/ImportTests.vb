@@ -23,7 +23,8 @@ Public Class ImportTests
     ''' <summary>
     ''' A statement as the bank gives it: "Время банка:" in A1, merged two-row headers in rows 9-10,
     ''' the operations from row 11, a totals line after an empty row. Rows: date, number, id, the
-    ''' counterparty's name, ИНН, account, bank, БИК, corr. account, debit, credit, purpose.
+    ''' counterparty's name, ИНН, account, bank, БИК, corr. account, debit, credit, purpose; Nothing
+    ''' leaves the cell empty.
     ''' </summary>
     Private Sub MakeStatement(ByVal ParamArray Rows()() As Object)
         Dim book As New HSSFWorkbook()
@@ -49,6 +50,7 @@ Public Class ImportTests
             row.GetCell(0).CellStyle = dates
             Dim values() As Object = {v(1), v(2), v(3), v(4), v(5), v(6), v(7), v(8), "ООО ""Вектор""", "7701234567", "40702810900000012345", v(9), v(10), v(11)}
             For c As Integer = 0 To values.Length - 1
+                If values(c) Is Nothing Then Continue For
                 If TypeOf values(c) Is String Then row.CreateCell(c + 1).SetCellValue(CStr(values(c))) Else row.CreateCell(c + 1).SetCellValue(CDbl(values(c)))
             Next
         Next
@@ -60,18 +62,23 @@ Public Class ImportTests
 
     Private Function KnownAndNew() As Object()()
         Return {
-            New Object() {New Date(LastYear, 2, 10), 101, 9001, "ООО ""ТоргСнаб""", "7702345678", "40702810100000099999", "ПАО ""Банк Пример""", "044525999", "30101810400000000999", 120000, 0, "Оплата по счету № 31 за товары"},
-            New Object() {New Date(LastYear, 3, 15), 102, 9002, "ООО ""Ромашка""", "7705555555", "40702810500000055555", "АО ""Банк Новый""", "044525111", "30101810000000000111", 0, 80000, "Поступление оплаты за товары по договору № 5"},
+            New Object() {New Date(LastYear, 2, 10), 101, 9001, "ООО ""ТоргСнаб""", "7702345678", "40702810100000099999", "ПАО ""Банк Пример""", "044525999", "30101810400000000999", 120000, Nothing, "Оплата по счету № 31 за товары"},
+            New Object() {New Date(LastYear, 3, 15), 102, 9002, "ООО ""Ромашка""", "7705555555", "40702810500000055555", "АО ""Банк Новый""", "044525111", "30101810000000000111", Nothing, 80000, "Поступление оплаты за товары по договору № 5"},
             New Object() {New Date(LastYear, 4, 20), 103, 9003, "ООО ""Ромашка""", "7705555555", "40702810500000055555", "АО ""Банк Новый""", "044525111", "30101810000000000111", 5000, 0, "Возмещение расходов"},
             New Object() {New Date(LastYear - 1, 11, 10), 90, 8001, "ООО ""ТоргСнаб""", "7702345678", "40702810100000099999", "ПАО ""Банк Пример""", "044525999", "30101810400000000999", 1000, 0, "Оплата по счету № 5 за товары"}}
     End Function
 
     ''' <summary>
-    ''' Opens the wizard as FormMaster does, presses Импорт and answers the boxes; returns their texts.
+    ''' Opens the wizard as FormMaster does, sets the period when one is given, presses Импорт and
+    ''' answers the boxes; returns their texts.
     ''' </summary>
-    Private Function Import() As String
+    Private Function Import(Optional ByVal First As Date = Nothing, Optional ByVal Last As Date = Nothing) As String
         Dim frm As New formИмпортИзExcel With {.IsCallerFormMaster = True}
         frm.Show()
+        If First <> Nothing Then
+            Find(Of DateTimePicker)(frm, "Date1").Value = First
+            Find(Of DateTimePicker)(frm, "Date2").Value = Last
+        End If
         Answering(DialogResult.OK, Sub() Find(Of Button)(frm, "ButImport").PerformClick())
         frm.Dispose()
         Return String.Join(vbLf, Messages)
@@ -103,6 +110,57 @@ Public Class ImportTests
         report = Import()
         Assert.Contains("операциям: 3", report)
         Assert.Equal(imported, Postings())
+    End Sub
+
+    <Fact>
+    Public Sub PeriodOverAYearEndTakesEveryDayBetweenItsDates()
+        MakeStatement(KnownAndNew())
+        Dim report As String = Import(New Date(LastYear - 1, 11, 1), New Date(LastYear, 3, 15))
+        Assert.Contains("операциям: 3", report)
+        Assert.Equal({"90", "101", "102"}, Query("SELECT Nдок FROM [АНАЛИЗ проводки] WHERE ИмпортID>=8000 AND ИмпортID<10000 ORDER BY ИмпортID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Sub
+
+    ''' <summary>
+    ''' The cleaned copy is named after the file whatever its extension, and never replaces it.
+    ''' </summary>
+    <Fact>
+    Public Sub CleaningAnUpperCaseXlsKeepsTheOriginal()
+        MakeStatement(KnownAndNew())
+        Dim upper As String = IO.Path.ChangeExtension(Statement, ".XLS")
+        IO.File.Move(Statement, upper)
+        Dim cleaned As String = ""
+        Answering(DialogResult.OK, Sub() cleaned = New MsExcelClear().ClearFile(upper, "БанкМосквы", False))
+        Assert.Equal(IO.Path.Combine(ImportFolder, "Выписка_очищен.XLS"), cleaned)
+        Assert.True(IO.File.Exists(upper))
+        Assert.True(New MsExcelImportSheetBank().VerifyColumns(New MsExcelImportSheetBank().LoadExcelTable(cleaned, MsExcelImportSheetBank.HDR.Yes, "Выписка"), False))
+    End Sub
+
+    <Fact>
+    Public Sub ComingBackToTheFileListKeepsTheChosenFileAndSheet()
+        Dim book As New HSSFWorkbook()
+        book.CreateSheet("Выписка").CreateRow(0).CreateCell(0).SetCellValue("дата_докум")
+        book.CreateSheet("Остатки").CreateRow(0).CreateCell(0).SetCellValue("счет")
+        For Each name As String In {"Январь.xls", "Февраль.xls"}
+            Using fs As New IO.FileStream(IO.Path.Combine(ImportFolder, name), IO.FileMode.Create)
+                book.Write(fs)
+            End Using
+        Next
+        Dim frm As New formИмпортИзExcel With {.IsCallerFormMaster = True}
+        Answering(DialogResult.OK, Sub()
+                                       frm.Show()
+                                       Dim files As ComboBox = Find(Of ComboBox)(frm, "MsExcelFileName")
+                                       Dim sheets As ComboBox = Find(Of ComboBox)(frm, "MsExcelSheet")
+                                       files.SelectedIndex = 1
+                                       Dim chosen As Object = files.SelectedValue
+                                       sheets.SelectedIndex = 1
+                                       Dim sheet As String = sheets.Text
+                                       frm.ActiveControl = Find(Of Control)(frm, "WebBank")
+                                       frm.ActiveControl = files
+                                       Application.DoEvents()
+                                       Assert.Equal(chosen, files.SelectedValue)
+                                       Assert.Equal(sheet, sheets.Text)
+                                   End Sub)
+        frm.Dispose()
     End Sub
 
     ''' <summary>

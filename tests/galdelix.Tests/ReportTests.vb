@@ -28,19 +28,29 @@ Public Class ReportTests
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray()).ToList()
     End Function
 
+    ''' <summary>
+    ''' Shows the balance report and checks its rows against the data now: each row's subreport (its
+    ''' header, then its rows) gets the rows of its own year, section and line, here that one row.
+    ''' </summary>
+    Private Sub ShowsTheBalanceWithItsSubreports()
+        frm.OpenReport(1)
+        Dim lines = Shown()
+        Assert.Equal(CLng(Scalar("SELECT count(*) FROM [Отчет_БалансQry]")), CLng(lines.Where(Function(l) l(0) <> "").Count()))
+        Assert.Equal(lines.Count, 3 * CInt(Scalar("SELECT count(*) FROM [Отчет_БалансQry]")))
+        For i As Integer = 0 To lines.Count - 3 Step 3
+            Assert.Equal(lines(i).Take(4), lines(i + 2).Skip(1).Take(4))
+        Next
+    End Sub
+
     <Fact>
     Public Sub CatalogReportShowsRowsWithTheirSubreportAndExports()
         Dim list = Find(Of ComboBox)(frm, "ComboBoxChooseReport")
         Assert.Equal("Бухгалтерский баланс", list.GetItemText(list.Items.Cast(Of Object).Single()))
-        frm.OpenReport(1)
-        Dim lines = Shown()
-        Dim rows = lines.Where(Function(l) l(0) <> "").ToList()
-        Assert.Equal(CLng(Scalar("SELECT count(*) FROM [Отчет_БалансQry]")), CLng(rows.Count))
-        ' Each row's subreport (its header, then its rows) gets the rows of its own year, section
-        ' and line: here that one row.
-        For i As Integer = 0 To lines.Count - 3
-            If lines(i)(0) <> "" Then Assert.Equal(lines(i).Take(4), lines(i + 2).Skip(1).Take(4))
-        Next
+        ShowsTheBalanceWithItsSubreports()
+        ' Opened again after the balances changed and a year was added, the subreports follow.
+        Query("UPDATE [АНАЛИЗ сальдо] SET исхДебет = исхДебет + 1000 WHERE Субсчет = '51.1'")
+        Query("INSERT INTO [АНАЛИЗ сальдо] (Год, Месяц, Субсчет, вхДебет, вхКредит, _Дебет, _Кредит, исхДебет, исхКредит) VALUES (?, 1, '51.1', 0, 0, 0, 0, 1000, 0)", Now.Year + 1)
+        ShowsTheBalanceWithItsSubreports()
         For Each button In {"Button1", "ButWord", "ButExcel"}
             Answering(DialogResult.OK, Sub() Find(Of Button)(frm, button).PerformClick())
         Next
