@@ -35,8 +35,9 @@ Public Class ReportTests
     Private Sub ShowsTheBalanceWithItsSubreports()
         frm.OpenReport(1)
         Dim lines = Shown()
-        Assert.Equal(CLng(Scalar("SELECT count(*) FROM [Отчет_БалансQry]")), CLng(lines.Where(Function(l) l(0) <> "").Count()))
-        Assert.Equal(lines.Count, 3 * CInt(Scalar("SELECT count(*) FROM [Отчет_БалансQry]")))
+        Dim count As Integer = CInt(Scalar("SELECT count(*) FROM [Отчет_БалансQry]"))
+        Assert.Equal(count, lines.Where(Function(l) l(0) <> "").Count())
+        Assert.Equal(3 * count, lines.Count)
         For i As Integer = 0 To lines.Count - 3 Step 3
             Assert.Equal(lines(i).Take(4), lines(i + 2).Skip(1).Take(4))
         Next
