@@ -32,58 +32,58 @@ Public Class Balans
             Dim tblBal As DataTable = dsBal.Tables(0)
 
             Dim htBal As New Hashtable
-            Dim drBalР As DataRow
+            Dim drBalNew As DataRow
             Dim drObor As DataRow
             Dim drBal As DataRow
 
             For i As Integer = 0 To tblObor.Count - 1
                 drObor = tblObor(i)
                 Dim strSub As String = drObor!Субсчет
-                drBalР = tblBal.NewRow
+                drBalNew = tblBal.NewRow
 
                 ' The first month seen for a subaccount opens at zero.
                 If Not htBal.ContainsKey(strSub) Then
-                    drBalР!вхДебет = 0
-                    drBalР!вхКредит = 0
+                    drBalNew!вхДебет = 0
+                    drBalNew!вхКредит = 0
                 Else
                     drBal = htBal.Item(strSub)
-                    drBalР!вхДебет = Core.INIT.nz(drBal!исхДебет, 0)
-                    drBalР!вхКредит = Core.INIT.nz(drBal!исхКредит, 0)
+                    drBalNew!вхДебет = Core.INIT.nz(drBal!исхДебет, 0)
+                    drBalNew!вхКредит = Core.INIT.nz(drBal!исхКредит, 0)
                 End If
 
-                drBalР!Год = CLng(drObor!Год)
-                drBalР!Месяц = CLng(drObor!Месяц)
-                drBalР!Субсчет = drObor!Субсчет
-                drBalР!_Дебет = CDbl(drObor!дбСумма)
-                drBalР!_Кредит = CDbl(drObor!крСумма)
+                drBalNew!Год = CLng(drObor!Год)
+                drBalNew!Месяц = CLng(drObor!Месяц)
+                drBalNew!Субсчет = drObor!Субсчет
+                drBalNew!_Дебет = CDbl(drObor!дбСумма)
+                drBalNew!_Кредит = CDbl(drObor!крСумма)
                 ' Example: opening 100/0 with turnover 50/200 gives -50, so the closing balance is
                 ' credit 50. A result of 0 closes at zero on both sides.
-                Dim sum4 As Double = CDbl(drBalР!вхДебет) - CDbl(drBalР!вхКредит) + CDbl(drBalР!_Дебет) - CDbl(drBalР!_Кредит)
+                Dim исхСальдо As Double = CDbl(drBalNew!вхДебет) - CDbl(drBalNew!вхКредит) + CDbl(drBalNew!_Дебет) - CDbl(drBalNew!_Кредит)
 
-                If sum4 > 0 Then
-                    drBalР!исхДебет = sum4
-                    drBalР!исхКредит = 0
+                If исхСальдо > 0 Then
+                    drBalNew!исхДебет = исхСальдо
+                    drBalNew!исхКредит = 0
                 Else
-                    drBalР!исхДебет = 0
-                    drBalР!исхКредит = -sum4
+                    drBalNew!исхДебет = 0
+                    drBalNew!исхКредит = -исхСальдо
                 End If
 
                 ' The latest row replaces the earlier one, so the next month reads this month's
                 ' closing balance.
                 If htBal.ContainsKey(strSub) Then
-                    htBal.Item(strSub) = drBalР
+                    htBal.Item(strSub) = drBalNew
                 Else
-                    htBal.Add(strSub, drBalР)
+                    htBal.Add(strSub, drBalNew)
                 End If
 
-                tblBal.Rows.Add(drBalР)
+                tblBal.Rows.Add(drBalNew)
             Next
-            Dim iolCount As Integer = myadp.Update(dsBal)
+            Dim updatedCount As Integer = myadp.Update(dsBal)
             ' Update failures are reported through CurrentError rather than as an exception.
             If myadp.CurrentError <> "" Then
                 СозданиеСальдоПоСчетам = "Создание сальдо по счетам. Ошибка: " & myadp.CurrentError
             Else
-                СозданиеСальдоПоСчетам = "Создание сальдо по счетам: OK, создано: " & iolCount
+                СозданиеСальдоПоСчетам = "Создание сальдо по счетам: OK, создано: " & updatedCount
             End If
             myadp.Dispose()
 
@@ -176,12 +176,12 @@ L0:
                 Next
             Next
 
-            Dim iolCount As Integer = myadp.Update(ds)
+            Dim updatedCount As Integer = myadp.Update(ds)
             ' Update failures are reported through CurrentError rather than as an exception.
             If myadp.CurrentError <> "" Then
                 РеформацияБаланса = "Реформация баланса. Ошибка: " & myadp.CurrentError
             Else
-                РеформацияБаланса = "Реформация баланса: OK, создано: " & iolCount
+                РеформацияБаланса = "Реформация баланса: OK, создано: " & updatedCount
             End If
             myadp.Dispose()
 
@@ -235,11 +235,11 @@ L0:
 
             Next
 
-            Dim iolCount As Integer = myadp.Update(dsNew)
+            Dim updatedCount As Integer = myadp.Update(dsNew)
             If myadp.CurrentError <> "" Then
                 СозданиеГруппыПроводок = "Создание группы проводок. Ошибка: " & myadp.CurrentError
             Else
-                СозданиеГруппыПроводок = "Создание группы проводок: OK, создано: " & iolCount
+                СозданиеГруппыПроводок = "Создание группы проводок: OK, создано: " & updatedCount
             End If
             myadp.Dispose()
 

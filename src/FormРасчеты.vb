@@ -80,19 +80,19 @@ Public Class FormРасчеты
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim D1 As Date
         Dim D2 As Date
-        Dim Итоги10 As Balans
+        Dim Итоги As Balans
         D1 = CDate(Me.Date1.Text)
         D2 = CDate(Me.Date2.Text)
-        Итоги10 = New Balans
+        Итоги = New Balans
 
         If CheckBoxДобавлениеГруппПроводок.Checked = True Then
-            MsgJOB = MsgJOB + Итоги10.СозданиеГруппыПроводок()
+            MsgJOB = MsgJOB + Итоги.СозданиеГруппыПроводок()
         End If
         If CheckBoxЗакрытиеПериода.Checked = True Then
-            MsgJOB = MsgJOB + Итоги10.РеформацияБаланса()
+            MsgJOB = MsgJOB + Итоги.РеформацияБаланса()
         End If
         If CheckBoxРасчетСальдо.Checked = True Then
-            MsgJOB = MsgJOB + Итоги10.СозданиеСальдоПоСчетам()
+            MsgJOB = MsgJOB + Итоги.СозданиеСальдоПоСчетам()
         End If
     End Sub
 

@@ -35,7 +35,7 @@ L0:
             Dim newFile = IO.Path.Combine(IO.Path.GetDirectoryName(fileXLS), IO.Path.GetFileNameWithoutExtension(fileXLS) & "_очищен" & IO.Path.GetExtension(fileXLS))
 
             If Not System.IO.File.Exists(fileXLS) Then
-                Dim Text As String = "Проверьте: " & Chr(13) & Chr(10) & FileXLS
+                Dim Text As String = "Проверьте: " & Chr(13) & Chr(10) & fileXLS
                 MsgBox(Text, MsgBoxStyle.Critical, "Очистка файла Excel")
                 Return ""
             Else
@@ -47,7 +47,7 @@ L0:
 
             AppExcel = CreateObject("Excel.Application", "")
 
-            xlWorkBook = AppExcel.Workbooks.Open(FileXLS)
+            xlWorkBook = AppExcel.Workbooks.Open(fileXLS)
             AppExcel.WindowState = xlMaximized
             AppExcel.Visible = IsVisible
             range1 = AppExcel.Cells(1, 1)
@@ -60,9 +60,9 @@ L0:
                 AppExcel.Rows("9:" & 10).Select
                 AppExcel.Selection.MergeCells = False
                 Dim range1Text As String = "", range2Text As String = ""
-                For rowIndex As Integer = 1 To AppExcel.Columns.Count
-                    range1 = AppExcel.Cells(9, rowIndex)
-                    range2 = AppExcel.Cells(10, rowIndex)
+                For columnIndex As Integer = 1 To AppExcel.Columns.Count
+                    range1 = AppExcel.Cells(9, columnIndex)
+                    range2 = AppExcel.Cells(10, columnIndex)
                     ' range1Text carries the last non-empty row-9 header forward, so "Amount" over
                     ' "In" and "Out" gives "amount_in" and "amount_out".
                     If range1.FormulaR1C1 <> "" Then
@@ -113,11 +113,11 @@ L0:
     End Function
 
     Private Sub CloseOpenExcel()
-        Dim processId As Long = 0
+        Dim processCount As Long = 0
         Try
             For Each processName As String In New String() {"excel"}
                 Dim processesByName() As Process = Process.GetProcessesByName(processName)
-                processId += processesByName.Length
+                processCount += processesByName.Length
                 Array.ForEach(processesByName, Sub(p) p.Kill())
             Next processName
         Catch e As Exception

@@ -63,16 +63,16 @@ Public Class MsExcelImportSheetBank
             Dim connectionString As String = GetConnectionString(FilePath, HDR.Yes)
             Dim connection As OleDbConnection = New OleDbConnection(connectionString)
             Dim command As OleDbCommand = New OleDbCommand
-            Dim Adapster As OleDbDataAdapter = New OleDbDataAdapter
+            Dim Adapter As OleDbDataAdapter = New OleDbDataAdapter
             Dim Tables As DataTable = New DataTable
 
             command.Connection = connection
             Dim hash As New Hashtable
             connection.Open()
-            Dim dataTable2 As DataTable = connection.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
-            For i As Integer = 0 To dataTable2.Rows.Count - 1
-                Dim columnName As String = dataTable2.Rows(i)("TABLE_NAME").ToString()
-                hash.Add(columnName, columnName)
+            Dim schemaTable As DataTable = connection.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
+            For i As Integer = 0 To schemaTable.Rows.Count - 1
+                Dim sheetName As String = schemaTable.Rows(i)("TABLE_NAME").ToString()
+                hash.Add(sheetName, sheetName)
             Next
 
             connection.Close()
@@ -109,14 +109,14 @@ Public Class MsExcelImportSheetBank
             ' The workbook's connection is closed also when the fill fails.
             Using connection As OleDbConnection = New OleDbConnection(connectionString)
                 Dim command As OleDbCommand = New OleDbCommand
-                Dim Adapster As OleDbDataAdapter = New OleDbDataAdapter
+                Dim Adapter As OleDbDataAdapter = New OleDbDataAdapter
                 Dim Tables As DataTable = New DataTable
 
                 command.Connection = connection
                 connection.Open()
                 command.CommandText = "SELECT * From [" & SheetName & "]" & strFilter
-                Adapster.SelectCommand = command
-                Adapster.Fill(Tables)
+                Adapter.SelectCommand = command
+                Adapter.Fill(Tables)
                 Tables.TableName = SheetName
                 connection.Close()
                 Return Tables
@@ -296,8 +296,8 @@ Public Class MsExcelImportSheetBank
     End Function
 
     Public Sub GetTableКонтрагенты()
-        Dim menuКонтрагенты As Core.Menus = Core.Init.MenuTagInfo("Каталог_Компании")
-        TableКонтрагенты = Core.Init.Dlookup("SELECT idФирма,Фирма,ИНН,ИмпортБанкСчет FROM [ФИРМЫ список]", menuКонтрагенты.ConnectionID)
+        Dim menuКонтрагенты As Core.Menus = Core.INIT.MenuTagInfo("Каталог_Компании")
+        TableКонтрагенты = Core.INIT.Dlookup("SELECT idФирма,Фирма,ИНН,ИмпортБанкСчет FROM [ФИРМЫ список]", menuКонтрагенты.ConnectionID)
         If TableКонтрагенты Is Nothing Then MsgBox("Определите таблицу [ФИРМЫ список]", MsgBoxStyle.Critical, "GetTableКонтрагенты")
     End Sub
 
@@ -305,21 +305,21 @@ Public Class MsExcelImportSheetBank
         Try
 
             Dim hshПримеры As New Hashtable
-            Dim menuПримеры As Core.Menus = Core.Init.MenuTagInfo("Каталог_Компании")
-            Dim TablePримеры = Core.Init.Dlookup("SELECT * FROM [АНАЛИЗ примеры] WHERE [КлючевыеФразы]<>''", menuПримеры.ConnectionID)
-            If TablePримеры Is Nothing Then MsgBox("Определите таблицу [АНАЛИЗ примеры]", MsgBoxStyle.Critical, "GetПримеры") : Return Nothing
-            For Each r As DataRow In TablePримеры.Rows
+            Dim menuПримеры As Core.Menus = Core.INIT.MenuTagInfo("Каталог_Компании")
+            Dim TableПримеры = Core.INIT.Dlookup("SELECT * FROM [АНАЛИЗ примеры] WHERE [КлючевыеФразы]<>''", menuПримеры.ConnectionID)
+            If TableПримеры Is Nothing Then MsgBox("Определите таблицу [АНАЛИЗ примеры]", MsgBoxStyle.Critical, "GetПримеры") : Return Nothing
+            For Each r As DataRow In TableПримеры.Rows
                 Dim КлючевыеФразы() As String = Split(r("КлючевыеФразы"), vbCrLf)
                 For Each строка As String In КлючевыеФразы
                     If строка <> "" Then hshПримеры(строка) = r
                 Next
             Next
 
-            TablePримеры.Dispose()
+            TableПримеры.Dispose()
 
-            TablePримеры = Core.Init.Dlookup("SELECT * FROM [АНАЛИЗ примеры] WHERE [idГруппа]<>0", menuПримеры.ConnectionID)
-            If TablePримеры Is Nothing Then MsgBox("Определите таблицу [АНАЛИЗ примеры]", MsgBoxStyle.Critical, "GetПримеры") : Return Nothing
-            For Each r As DataRow In TablePримеры.Rows
+            TableПримеры = Core.INIT.Dlookup("SELECT * FROM [АНАЛИЗ примеры] WHERE [idГруппа]<>0", menuПримеры.ConnectionID)
+            If TableПримеры Is Nothing Then MsgBox("Определите таблицу [АНАЛИЗ примеры]", MsgBoxStyle.Critical, "GetПримеры") : Return Nothing
+            For Each r As DataRow In TableПримеры.Rows
                 Dim strTemp As String = "Д" & r("СчетДебет") & "К" & r("СчетКредит")
                 hshПримеры(strTemp) = r
             Next

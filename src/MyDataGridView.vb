@@ -3,16 +3,16 @@ Imports System.Windows.Forms.BindingNavigator
 Public Class MyDataGridView
 
     Public Property Binding_Source As BindingSource
-    Private _MyBindigNavigator As galdelix.MyBindingNavigator
+    Private _MyBindingNavigator As galdelix.MyBindingNavigator
     ''' <summary>
     ''' Only stores the reference; setting it adds nothing to Controls.
     ''' </summary>
     Public Property MyBindingNavigator As galdelix.MyBindingNavigator
         Get
-            Return _MyBindigNavigator
+            Return _MyBindingNavigator
         End Get
         Set(ByVal value As galdelix.MyBindingNavigator)
-            _MyBindigNavigator = value
+            _MyBindingNavigator = value
         End Set
     End Property
     Public Property GroupColumns As String

@@ -96,7 +96,7 @@ Public Class formReportsBalance
         End Try
     End Sub
 
-    Private Sub Form_OpenReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub formReportsBalance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler ComboBoxChooseReport.SelectedIndexChanged, AddressOf Me.ComboBoxChooseReport_SelectedIndexChanged
     End Sub
 
@@ -205,7 +205,7 @@ Public Class formReportsBalance
             ReportViewer1.LocalReport.DataSources.Clear()
             ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("DataSet1", LoadReportData(ReportID)))
 
-            AddHandler ReportViewer1.LocalReport.SubreportProcessing, AddressOf LocalReport_SubreportProcessingForum
+            AddHandler ReportViewer1.LocalReport.SubreportProcessing, AddressOf LocalReport_SubreportProcessing
 
             ' The subreports' cached tables are dropped, so this report's subreports query anew.
             If Dataset_Subreport(0) IsNot Nothing Then Dataset_Subreport(0).Dispose() : Dataset_Subreport(0) = Nothing
@@ -218,7 +218,7 @@ Public Class formReportsBalance
         ReportViewer1.RefreshReport()
     End Sub
 
-    Private Sub LocalReport_SubreportProcessingForum(ByVal sender As Object, ByVal e As SubreportProcessingEventArgs)
+    Private Sub LocalReport_SubreportProcessing(ByVal sender As Object, ByVal e As SubreportProcessingEventArgs)
         ' Only the first data source name requested by the subreport is filled.
         e.DataSources.Add(New ReportDataSource(e.DataSourceNames(0), LoadSubReportData(e)))
     End Sub
@@ -290,12 +290,11 @@ Public Class formReportsBalance
             Dim mWarning() As Warning = Nothing
             Dim mStreams() As String = Nothing
 
-            Dim m11 As String = Nothing, m12 As String = Nothing, m13 As String = Nothing
+            Dim mimeType As String = Nothing, encoding As String = Nothing, extension As String = Nothing
             Dim bytes As Byte()
 
-            ' The format names are Report Viewer render extension names. m11, m12 and m13 receive
-            ' the mime type, encoding and file extension.
-            bytes = ReportViewer1.LocalReport.Render(TypeDoc, Nothing, m11, m12, m13, mStreams, mWarning)
+            ' The format names are Report Viewer render extension names.
+            bytes = ReportViewer1.LocalReport.Render(TypeDoc, Nothing, mimeType, encoding, extension, mStreams, mWarning)
 
             ' A fixed name in the temp folder is overwritten on every export. Creating it fails if
             ' another program still has the file open.
