@@ -23,8 +23,7 @@ Public Class MsExcelBalance
             Dim fileNewXLS As String = Replace(fileXLS, ".xls", "_" & MyYear & ".xls")
 
             If Not System.IO.File.Exists(fileXLS) Then
-                Dim sss As String = "Проверьте: " & vbNewLine & fileXLS
-                MsgBox(sss, MsgBoxStyle.Critical, "Подготовка баланса в формате Excel")
+                MsgBox("Проверьте: " & vbNewLine & fileXLS, MsgBoxStyle.Critical, "Подготовка баланса в формате Excel")
                 Return ""
             End If
 
@@ -47,7 +46,7 @@ Public Class MsExcelBalance
 
             For j As Integer = 0 To TblProfit.Columns.Count - 1
                 For i As Integer = 0 To TblProfit.Rows.Count - 1
-                    Dim sFld As String = CType(TblProfit.Rows(i).Item(j) & "", String)
+                    Dim sFld As String = TblProfit.Rows(i).Item(j) & ""
                     If sFld <> "" Then
                         If sFld.StartsWith("{") Then
                             If Data.ContainsKey(sFld) Then
@@ -67,7 +66,7 @@ Public Class MsExcelBalance
             AppExcel.Sheets(1).Select()
             For j As Integer = 0 To TblOsnov.Columns.Count - 1
                 For i As Integer = 0 To TblOsnov.Rows.Count - 1
-                    Dim sFld As String = CType(TblOsnov.Rows(i).Item(j) & "", String)
+                    Dim sFld As String = TblOsnov.Rows(i).Item(j) & ""
                     If sFld <> "" Then
                         If sFld.StartsWith("{") Then
                             If Data.ContainsKey(sFld) Then
@@ -181,9 +180,9 @@ Public Class MsExcelBalance
 
             ' Any section other than "Актив" is added to the liabilities total.
             If nКодСтрок.ДокРаздел = "Актив" Then
-                nSumАктив += Convert.ToDouble(nКодСтрок.ДокСумма)
+                nSumАктив += nКодСтрок.ДокСумма
             Else
-                nSumПассив += Convert.ToDouble(nКодСтрок.ДокСумма)
+                nSumПассив += nКодСтрок.ДокСумма
             End If
         Next
 
@@ -207,9 +206,9 @@ Public Class MsExcelBalance
             End If
 
             If nКодСтрок.ДокРаздел = "Актив" Then
-                nSumАктив += Convert.ToDouble(nКодСтрок.ДокСумма)
+                nSumАктив += nКодСтрок.ДокСумма
             Else
-                nSumПассив += Convert.ToDouble(nКодСтрок.ДокСумма)
+                nSumПассив += nКодСтрок.ДокСумма
             End If
         Next
 
@@ -236,7 +235,7 @@ Public Class MsExcelBalance
                 ' the bracket placeholders, and the sum keeps the signs.
                 Data(sKey) = Convert.ToInt64((Math.Abs(nКодСтрок.ДокСумма) / 1000)) 'округленная сумма в тыс.руб.
             End If
-            nSumПрибыль += Convert.ToDouble(nКодСтрок.ДокСумма)
+            nSumПрибыль += nКодСтрок.ДокСумма
         Next
         Data("{2400}1") = CLng(Math.Abs(nSumПрибыль) / 1000)
         ' A total of -12345 gives "(", 12 and ")". A zero total gets no brackets.
@@ -257,7 +256,7 @@ Public Class MsExcelBalance
             Else
                 Data(sKey) = Convert.ToInt64((Math.Abs(nКодСтрок.ДокСумма) / 1000)) 'округленная сумма в тыс.руб.
             End If
-            nSumПрибыль += Convert.ToDouble(nКодСтрок.ДокСумма)
+            nSumПрибыль += nКодСтрок.ДокСумма
         Next
         Data("{2400}2") = CLng(Math.Abs(nSumПрибыль) / 1000)
         If nSumПрибыль < 0 Then

@@ -35,8 +35,7 @@ L0:
             Dim newFile = IO.Path.Combine(IO.Path.GetDirectoryName(fileXLS), IO.Path.GetFileNameWithoutExtension(fileXLS) & "_очищен" & IO.Path.GetExtension(fileXLS))
 
             If Not System.IO.File.Exists(fileXLS) Then
-                Dim Text As String = "Проверьте: " & Chr(13) & Chr(10) & fileXLS
-                MsgBox(Text, MsgBoxStyle.Critical, "Очистка файла Excel")
+                MsgBox("Проверьте: " & Chr(13) & Chr(10) & fileXLS, MsgBoxStyle.Critical, "Очистка файла Excel")
                 Return ""
             Else
                 ' An earlier cleaned copy is removed so SaveAs finds no existing file.

@@ -62,11 +62,6 @@ Public Class MsExcelImportSheetBank
         Try
             Dim connectionString As String = GetConnectionString(FilePath, HDR.Yes)
             Dim connection As OleDbConnection = New OleDbConnection(connectionString)
-            Dim command As OleDbCommand = New OleDbCommand
-            Dim Adapter As OleDbDataAdapter = New OleDbDataAdapter
-            Dim Tables As DataTable = New DataTable
-
-            command.Connection = connection
             Dim hash As New Hashtable
             connection.Open()
             Dim schemaTable As DataTable = connection.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
@@ -79,7 +74,7 @@ Public Class MsExcelImportSheetBank
             Return hash
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             LoadExcelSheets = Nothing
         End Try
     End Function
@@ -122,7 +117,7 @@ Public Class MsExcelImportSheetBank
                 Return Tables
             End Using
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "LoadExcelTable")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "LoadExcelTable")
         End Try
         Return Nothing
     End Function
@@ -148,8 +143,7 @@ Public Class MsExcelImportSheetBank
             Next
             For Each item As Object In items
                 Dim values As Object() = New Object(Props.Length - 1) {}
-                Dim i As Object
-                For i = 0 To Props.Length - 1
+                For i As Integer = 0 To Props.Length - 1
                     values(i) = Props(i).GetValue(item, Nothing)
                 Next
                 dataTable.Rows.Add(values)

@@ -196,9 +196,9 @@ Public Class formReportsBalance
 
             ' The invoice template needs the image folder as a file URI and a document id of 0.
             If mr.ReportFile = "galdelix.MyReport_Invoice.rdlc" Then
-                Dim ImagePath As String = "file://" & My.Application.Info.DirectoryPath.ToString() & "\Images\"
+                Dim ImagePath As String = "file://" & My.Application.Info.DirectoryPath & "\Images\"
                 Dim parampath As New ReportParameter("Param_ImagePath", ImagePath)
-                Dim paramID As New ReportParameter("Param_idDocum", CType(0, String))
+                Dim paramID As New ReportParameter("Param_idDocum", "0")
                 ReportViewer1.LocalReport.SetParameters(New ReportParameter() {parampath, paramID})
             End If
 

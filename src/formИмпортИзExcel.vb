@@ -59,10 +59,10 @@ Public Class formИмпортИзExcel
                 Next
             End If
             GroupTabs_SelectedIndexChanged(Nothing, Nothing)
-            ' Index 3 is the Настройка tab, so the wizard runs with three tabs.
-            GroupTabs.TabPages.RemoveAt(3)
+            ' The wizard runs with three tabs.
+            GroupTabs.TabPages.Remove(Настройка)
             'Обновление списка годов
-            For y As Integer = CInt(Now.Year) To CInt(Now.Year - 10) Step -1
+            For y As Integer = Now.Year To Now.Year - 10 Step -1
                 ListBoxГод.Items.Add(y)
             Next
             ' The default period is the whole previous calendar year: 1 Jan to 31 Dec of Y-1, with
@@ -209,9 +209,9 @@ Public Class formИмпортИзExcel
                 Dim str1 As String = ""
                 ' The line order must match the read above.
                 str1 = str1 + WebBank.Text + vbCrLf
-                str1 = str1 + MsExcelFolder.Text.ToString & vbCrLf
-                str1 = str1 + MsExcelFileName.Text.ToString & vbCrLf
-                str1 = str1 + MsExcelSheet.Text.ToString & vbCrLf
+                str1 = str1 + MsExcelFolder.Text & vbCrLf
+                str1 = str1 + MsExcelFileName.Text & vbCrLf
+                str1 = str1 + MsExcelSheet.Text & vbCrLf
                 System.IO.File.WriteAllText(strSetting, str1) ' file to write to
             End If
             GetMySetting = Nothing
@@ -378,11 +378,10 @@ Public Class formИмпортИзExcel
             ButPrev.Enabled = (GroupTabs.SelectedIndex > 0)
             ButNext.Enabled = (GroupTabs.SelectedIndex < GroupTabs.TabCount - 1)
 
-            ' Index 2 is the Очистка tab; its column list is reread from the file each time it is
-            ' shown.
-            If (GroupTabs.SelectedIndex = 2) Then
+            ' The Очистка tab's column list is reread from the file each time it is shown.
+            If (GroupTabs.SelectedTab Is Очистка) Then
                 MsExcelLoadColumns()
-            ElseIf (GroupTabs.SelectedIndex = 3) Then
+            ElseIf (GroupTabs.SelectedTab Is Настройка) Then
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
@@ -399,7 +398,7 @@ Public Class formИмпортИзExcel
                 ColumnsExcel.Items.Clear()
                 ColumnsExcel.BeginUpdate()
                 For Each item As DataColumn In table1.Columns
-                    ColumnsExcel.Items.Add(item.ColumnName.ToString)
+                    ColumnsExcel.Items.Add(item.ColumnName)
                 Next
                 ColumnsExcel.EndUpdate()
                 ColumnsExcel.Refresh()
