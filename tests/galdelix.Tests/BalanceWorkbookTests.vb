@@ -3,7 +3,7 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
 
 ''' <summary>
-''' J6: MsExcelBalance.OpenBalance fills the template with the year's balance and results.
+''' MsExcelBalance.OpenBalance fills the template with the year's balance and results.
 ''' </summary>
 Public Class BalanceWorkbookTests
 

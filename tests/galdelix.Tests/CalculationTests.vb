@@ -1,7 +1,7 @@
 Imports galdelix
 
 ''' <summary>
-''' J4: the checked steps of FormРасчеты, run as the program runs them, and the rules they rest on.
+''' The checked steps of FormРасчеты, run as the program runs them, and the rules they rest on.
 ''' </summary>
 Public Class CalculationTests
 

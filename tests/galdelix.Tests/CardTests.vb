@@ -2,7 +2,7 @@ Imports galdelix
 Imports galdelix.Controls
 
 ''' <summary>
-''' J1 (company details), J3 (posting check) and J8 (the other cards), opened as the program opens
+''' Company details, the posting check and the other cards, opened as the program opens
 ''' them, and the binding and saving rules they rest on.
 ''' </summary>
 Public Class CardTests

@@ -1,7 +1,7 @@
 Imports galdelix
 
 ''' <summary>
-''' J0 (start) and J7 (the service tab) through FormMaster as the program opens it.
+''' The start and the service tab, through FormMaster as the program opens it.
 ''' </summary>
 Public Class FormMasterTests
     Implements IDisposable

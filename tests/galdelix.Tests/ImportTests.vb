@@ -3,7 +3,7 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.Util
 
 ''' <summary>
-''' J2: a raw bank statement imported through formИмпортИзExcel, and the matching rules of
+''' A raw bank statement imported through formИмпортИзExcel, and the matching rules of
 ''' MsExcelImportSheetBank.
 ''' </summary>
 Public Class ImportTests

@@ -1,7 +1,7 @@
 Imports galdelix
 
 ''' <summary>
-''' J5: the catalogue's reports in formReportsBalance, shown and exported.
+''' The catalogue's reports in formReportsBalance, shown and exported.
 ''' </summary>
 Public Class ReportTests
     Implements IDisposable
